@@ -1,0 +1,121 @@
+Imports System.Web.Security
+
+Imports GarviLia.Recursos
+
+
+Partial Public Class AddRecurso
+    Inherits System.Web.UI.Page
+
+    Dim Key As Guid
+
+    Public Sub New()
+        AddHandler Me.Load, AddressOf Page_Load
+    End Sub
+
+
+    Private Sub ButtonGuardar_Click(sender As Object, e As System.EventArgs) Handles ButtonGuardar.Click
+        Dim RecursosManager As GestorRecurso
+        Dim MemeberShipRecurso As MembershipUser
+        Dim MemeberShipStatus As New MembershipCreateStatus
+        Dim Activo As Boolean
+        Dim Recurso As Recurso
+
+        RecursosManager = New GestorRecurso(Configuration.ConfigurationManager.ConnectionStrings("DaltaNoEntities").ConnectionString)
+        Try
+
+            'Creamos el Usuario
+            Activo = IIf(CheckBoxBaja.Checked = False, True, False)
+
+            ' CreateUser reports failure through the status value and returns Nothing rather than
+            ' throwing. The approved flag is the inverse of the inactive checkbox, so an inactive
+            ' resource gets a login that cannot sign in.
+            MemeberShipRecurso = Membership.CreateUser(TextBoxUserName.Text, TextBoxPassword.Text, _
+                                                       TextBoxEmail.Text, Nothing, Nothing, Activo, MemeberShipStatus)
+
+
+            ' The login and its role are created before the resource is stored. If AñadirRecurso
+            ' fails, the account and role stay in place.
+            If Not IsNothing(MemeberShipRecurso) Then
+                'Asignamos el rol sobre el usuario
+                Roles.AddUserToRole(MemeberShipRecurso.UserName, DropDownListPerfiles.SelectedValue)
+
+                'creamos la clase recurso y asignamos los valores oportunos
+                Recurso = New Recurso(MemeberShipRecurso.ProviderUserKey, TextBoxDNI.Text, _
+                                      TextBoxNombre.Text, TextBoxApellido1.Text, TextBoxTelefono.Text, _
+                                      TextBoxEmail.Text, TextBoxCosteHora.Text, TextBoxColorID.Text, _
+                                      CheckBoxBaja.Checked, TextBoxApellido2.Text, TextBoxDireccion.Text, _
+                                      TextBoxPoblacion.Text, TextBoxCP.Text)
+
+                'Creamos el Recurso y se almacenam
+                RecursosManager.AñadirRecurso(Recurso)
+                Response.Redirect("~/Pages/Recursos/Default.aspx?new=" + MemeberShipRecurso.ProviderUserKey.ToString)
+            Else
+                ' This turns the creation status into an exception, so the catch block shows the
+                ' status name as its message.
+                Throw New Exception(MemeberShipStatus.ToString)
+            End If
+
+        Catch ex As Exception
+            ' This needs the master page to hold MsgBoxExcepcion with a ModalPopupExtenderPanel
+            ' inside it, or these casts fail.
+            CType(Master.FindControl("MsgBoxExcepcion"), MsgBoxException).cTextoCabecera = ex.GetType.ToString
+            CType(Master.FindControl("MsgBoxExcepcion"), MsgBoxException).cTextoExcepcion = ex.Message
+            CType(Master.FindControl("MsgBoxExcepcion").FindControl("ModalPopupExtenderPanel"), AjaxControlToolkit.ModalPopupExtender).Show()
+        End Try
+
+    End Sub
+
+    Private Sub ButtonModificar_Click(sender As Object, e As System.EventArgs) Handles ButtonModificar.Click
+        Dim RecursosManager As GestorRecurso
+        Dim MemeberShipRecurso As MembershipUser
+        Dim MemeberShipStatus As New MembershipCreateStatus
+        Dim Activo As Boolean
+        Dim Recurso As Recurso
+
+        RecursosManager = New GestorRecurso(Configuration.ConfigurationManager.ConnectionStrings("DaltaNoEntities").ConnectionString)
+        
+        Try
+
+            ' The resource row is saved before the membership changes. A failure further down
+            ' leaves the row updated and the login untouched.
+            Recurso = RecursosManager.ObtenerRecurso(Key)
+            Recurso.DNI = TextBoxDNI.Text
+            Recurso.Nombre = TextBoxNombre.Text
+            Recurso.PrimerApellido = TextBoxApellido1.Text
+            Recurso.SegundoApelldio = TextBoxApellido2.Text
+            Recurso.Direccion = TextBoxDireccion.Text
+            Recurso.Poblacion = TextBoxPoblacion.Text
+            Recurso.CodigoPostal = TextBoxCP.Text
+            Recurso.Telefono = TextBoxTelefono.Text
+            Recurso.Email = TextBoxEmail.Text
+            Recurso.CosteHora = TextBoxCosteHora.Text
+            Recurso.ColorID = TextBoxColorID.Text
+            Recurso.IsBaja = CheckBoxBaja.Checked
+
+            'Actualizamos el recurso
+            RecursosManager.ModificarRecurso(Recurso)
+
+            MemeberShipRecurso = Membership.GetUser(Key)
+
+            'Actualizamos el Roll
+            Roles.RemoveUserFromRoles(MemeberShipRecurso.UserName, Roles.GetRolesForUser(MemeberShipRecurso.UserName))
+            Roles.AddUserToRole(MemeberShipRecurso.UserName, DropDownListPerfiles.SelectedValue)
+
+            'Actualizamos el MemberShip
+            Activo = IIf(CheckBoxBaja.Checked = False, True, False)
+            ' An unapproved membership user cannot log in, so marking the resource inactive also
+            ' blocks its login.
+            MemeberShipRecurso.IsApproved = Activo
+            Membership.UpdateUser(MemeberShipRecurso)
+
+            
+            Response.Redirect("~/Pages/Recursos/Default.aspx?upd=" + MemeberShipRecurso.ProviderUserKey.ToString)
+            
+        Catch ex As Exception
+            CType(Master.FindControl("MsgBoxExcepcion"), MsgBoxException).cTextoCabecera = ex.GetType.ToString
+            CType(Master.FindControl("MsgBoxExcepcion"), MsgBoxException).cTextoExcepcion = ex.Message
+            CType(Master.FindControl("MsgBoxExcepcion").FindControl("ModalPopupExtenderPanel"), AjaxControlToolkit.ModalPopupExtender).Show()
+        End Try
+    End Sub
+
+End Class
