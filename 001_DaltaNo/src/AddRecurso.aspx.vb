@@ -12,6 +12,54 @@ Partial Public Class AddRecurso
         AddHandler Me.Load, AddressOf Page_Load
     End Sub
 
+    Private Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+        Try
+            If Not IsPostBack Then
+                DropDownListPerfiles.DataSource = Roles.GetAllRoles()
+                DropDownListPerfiles.DataBind()
+            End If
+
+            ' Con RecursoID en la query string la pagina modifica ese recurso
+            If Not IsNothing(Request.QueryString("RecursoID")) Then
+                Key = New Guid(Request.QueryString("RecursoID"))
+                ' El usuario y su contraseña no se cambian al modificar
+                RequiredFieldUserName.Enabled = False
+                RequiredFieldPassword.Enabled = False
+                RequiredFieldConfirmPassword.Enabled = False
+
+                If Not IsPostBack Then
+                    Dim Recurso As Recurso = New GestorRecurso(Configuration.ConfigurationManager.ConnectionStrings("DaltaNoEntities").ConnectionString).ObtenerRecurso(Key)
+                    With Recurso
+                        TextBoxDNI.Text = .DNI
+                        TextBoxNombre.Text = .Nombre
+                        TextBoxApellido1.Text = .PrimerApellido
+                        TextBoxApellido2.Text = .SegundoApelldio
+                        TextBoxDireccion.Text = .Direccion
+                        TextBoxPoblacion.Text = .Poblacion
+                        TextBoxCP.Text = .CodigoPostal
+                        TextBoxTelefono.Text = .Telefono
+                        TextBoxEmail.Text = .Email
+                        TextBoxCosteHora.Text = .CosteHora
+                        TextBoxColorID.Text = .ColorID
+                        CheckBoxBaja.Checked = .IsBaja
+                    End With
+
+                    Dim Usuario As MembershipUser = Membership.GetUser(Key)
+                    TextBoxUserName.Text = Usuario.UserName
+                    TextBoxUserName.Enabled = False
+                    DropDownListPerfiles.SelectedValue = Roles.GetRolesForUser(Usuario.UserName)(0)
+
+                    ButtonModificar.Visible = True
+                    ButtonGuardar.Visible = False
+                End If
+            End If
+        Catch ex As Exception
+            CType(Master.FindControl("MsgBoxExcepcion"), MsgBoxException).cTextoCabecera = ex.GetType.ToString
+            CType(Master.FindControl("MsgBoxExcepcion"), MsgBoxException).cTextoExcepcion = ex.Message
+            CType(Master.FindControl("MsgBoxExcepcion").FindControl("ModalPopupExtenderPanel"), AjaxControlToolkit.ModalPopupExtender).Show()
+        End Try
+    End Sub
+
 
     Private Sub ButtonGuardar_Click(sender As Object, e As System.EventArgs) Handles ButtonGuardar.Click
         Dim RecursosManager As GestorRecurso

@@ -124,11 +124,11 @@ Public Class _Default1
                     ' "new" takes precedence over "upd". A malformed GUID in the query string
                     ' throws FormatException, which the popup then reports.
                     If DataBinder.Eval(e.Row.DataItem, "RecursoID").Equals(New Guid(Request.QueryString("new"))) Then
-                        e.Row.BackColor = Color.Green
+                        e.Row.BackColor = System.Drawing.Color.Green
                     End If
                 ElseIf Not (IsNothing(Request.QueryString("upd"))) Then
                     If DataBinder.Eval(e.Row.DataItem, "RecursoID").Equals(New Guid(Request.QueryString("upd"))) Then
-                        e.Row.BackColor = Color.Orange
+                        e.Row.BackColor = System.Drawing.Color.Orange
                     End If
                 End If
 

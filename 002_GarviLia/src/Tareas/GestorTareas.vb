@@ -147,7 +147,7 @@ Namespace Tareas
                                         Select t
                     ' Each row triggers one lookup through each of the four managers, so the
                     ' number of calls grows with the number of tasks.
-                    For Each Tareas In cTareas
+                    For Each Tareas As tblTarea In cTareas
                         cTarea = New Tarea(Tareas.TareaID, cFase.ObtenerFase(Tareas.FaseID), cRecurso.ObtenerRecurso(Tareas.RecursoID),
                                 Tareas.Asunto, cPrioridad.ObtenerPrioridad(Tareas.PrioridadID), cEstado.ObtenerEstado(Tareas.EstadoID),
                                 Tareas.Progreso, Tareas.FechaInicio, Tareas.FechaPrevisionFin, Tareas.IsBaja, Tareas.Observaciones, Tareas.FechaFin)

@@ -16,7 +16,7 @@ Public Class Gasto
     Private sObservaciones As String
     Private bPersonal As Boolean
 
-    Public Property cProyectoGasto() As Proyectos.Gastos.Gasto
+    Public Property Gasto() As Proyectos.Gastos.Gasto
         Get
             Return cGasto
         End Get

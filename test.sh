@@ -1,0 +1,7 @@
+#!/bin/bash
+# Builds every project and runs the tests under Mono; ends with the runner's summary.
+set -e
+cd "$(dirname "$0")"
+export MONO_IOMAP=all
+dotnet build DaltaNo.slnx -nologo -v q -clp:ErrorsOnly
+mono ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe tests/DaltaNo.Tests/bin/DaltaNo.Tests.dll -parallel none
