@@ -1,0 +1,33 @@
+Imports System.Configuration
+Imports System.Data.Common
+Imports System.IO
+
+' Una base de datos nueva creada con database/DaltaNo.sql, en su propia carpeta (DALTANO_DATA).
+Public Class BaseDeDatos
+    Implements IDisposable
+
+    Public ReadOnly Carpeta As String = Path.Combine(Path.GetTempPath(), "daltano-bd-" & Guid.NewGuid().ToString("N"))
+    Public ReadOnly Conexion As String = ConfigurationManager.ConnectionStrings("DaltaNoEntities").ConnectionString
+
+    Public Sub New()
+        Directory.CreateDirectory(Carpeta)
+        Environment.SetEnvironmentVariable("DALTANO_DATA", Carpeta)
+        Dim raiz As String = AppDomain.CurrentDomain.BaseDirectory
+        While Not File.Exists(Path.Combine(raiz, "database", "DaltaNo.sql"))
+            raiz = Path.GetDirectoryName(raiz.TrimEnd("/"c))
+        End While
+        Using c As DbConnection = DbProviderFactories.GetFactory("DaltaNo.SqlServer").CreateConnection()
+            c.ConnectionString = ConfigurationManager.ConnectionStrings("DaltaNoReporting").ConnectionString
+            c.Open()
+            Using orden As DbCommand = c.CreateCommand()
+                orden.CommandText = File.ReadAllText(Path.Combine(raiz, "database", "DaltaNo.sql"))
+                orden.ExecuteNonQuery()
+            End Using
+        End Using
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Directory.Delete(Carpeta, True)
+    End Sub
+
+End Class
