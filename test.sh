@@ -3,5 +3,5 @@
 set -e
 cd "$(dirname "$0")"
 export MONO_IOMAP=all
-dotnet build DaltaNo.slnx -nologo -v q -clp:ErrorsOnly
+flock /tmp/daltano-build.lock dotnet build DaltaNo.slnx -nologo -v q -clp:ErrorsOnly
 mono ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe tests/DaltaNo.Tests/bin/DaltaNo.Tests.dll -parallel none

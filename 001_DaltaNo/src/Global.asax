@@ -1,0 +1,1 @@
+<%@ Application Inherits="DaltaNo.Global_asax" %>

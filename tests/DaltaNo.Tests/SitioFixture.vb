@@ -1,0 +1,38 @@
+Imports System.IO
+
+' Starts the site as start.sh does, on its own port and a fresh database, and stops it at the end.
+Public Class SitioFixture
+    Implements IDisposable
+
+    Public Const Url As String = "http://127.0.0.1:8099/"
+    Public ReadOnly datos As String = Path.Combine(Path.GetTempPath(), "daltano-pruebas-" & Guid.NewGuid().ToString("N"))
+
+    Public Sub New()
+        Ejecutar("--background")
+    End Sub
+
+    Private Sub Ejecutar(argumento As String)
+        Dim raiz As String = AppDomain.CurrentDomain.BaseDirectory
+        While Not File.Exists(Path.Combine(raiz, "start.sh"))
+            raiz = Path.GetDirectoryName(raiz.TrimEnd("/"c))
+        End While
+        Dim inicio As New ProcessStartInfo("bash", """" & Path.Combine(raiz, "start.sh") & """ " & argumento) With {.UseShellExecute = False}
+        inicio.EnvironmentVariables("DALTANO_PORT") = "8099"
+        inicio.EnvironmentVariables("DALTANO_DATA") = datos
+        Using proceso As Process = Process.Start(inicio)
+            proceso.WaitForExit()
+            If proceso.ExitCode <> 0 Then Throw New Exception("start.sh " & argumento & " terminó con " & proceso.ExitCode)
+        End Using
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Ejecutar("--stop")
+        Directory.Delete(datos, True)
+    End Sub
+
+End Class
+
+<CollectionDefinition("Sitio")>
+Public Class SitioColeccion
+    Implements ICollectionFixture(Of SitioFixture)
+End Class
