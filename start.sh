@@ -9,7 +9,6 @@ set -e
 REPO="$(cd "$(dirname "$0")" && pwd)"
 export DALTANO_DATA="${DALTANO_DATA:-$REPO/data}"
 PORT="${DALTANO_PORT:-8080}"
-FCGI_PORT=$((PORT + 1000))
 RUN="$DALTANO_DATA/run"
 SITE="$REPO/001_DaltaNo/src"
 
@@ -18,6 +17,7 @@ parar() {
     [ -f "$f" ] && kill "$(cat "$f")" 2>/dev/null || true
     rm -f "$f"
   done
+  rm -f "$RUN/fastcgi.sock"
 }
 
 if [ "$1" = "--stop" ]; then parar; exit 0; fi
@@ -40,9 +40,12 @@ parar
 
 # Mono compiles the pages under TMPDIR: one folder per data folder keeps two instances apart.
 MONO_IOMAP=all TMPDIR="$RUN/tmp" setsid fastcgi-mono-server4 \
-  --applications="/:$SITE,/TelsaLin:$REPO/005_TelsaLin/src" --socket="tcp:127.0.0.1:$FCGI_PORT" \
+  --applications="/:$SITE,/TelsaLin:$REPO/005_TelsaLin/src" --socket="unix:$RUN/fastcgi.sock" \
   </dev/null >"$RUN/fastcgi.log" 2>&1 &
 echo $! >"$RUN/fastcgi.pid"
+# nginx's workers connect to the FastCGI socket: open it to them once it exists.
+for i in $(seq 1 60); do [ -S "$RUN/fastcgi.sock" ] && break; sleep 0.5; done
+chmod a+rw "$RUN/fastcgi.sock" 2>/dev/null || true
 
 cat >"$RUN/nginx.conf" <<EOF
 worker_processes 1;
@@ -66,12 +69,12 @@ http {
       fastcgi_param PATH_INFO "";
       fastcgi_param SCRIPT_FILENAME \$document_root\$fastcgi_script_name;
       fastcgi_read_timeout 300s;
-      fastcgi_pass 127.0.0.1:$FCGI_PORT;
+      fastcgi_pass unix:$RUN/fastcgi.sock;
     }
   }
 }
 EOF
-nginx -c "$RUN/nginx.conf" -e "$RUN/nginx-error.log" -p "$RUN"
+nginx -c "$RUN/nginx.conf" -e "$RUN/nginx-error.log" -p "$RUN" || { parar; exit 1; }
 
 # The first request compiles the login page: wait for it.
 for i in $(seq 1 180); do

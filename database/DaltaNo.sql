@@ -79,8 +79,8 @@ CREATE TABLE tblProyecto (
 
 -- Recursos que forman parte de cada proyecto (relación varios a varios tblProyectoRecurso)
 CREATE TABLE tblProyectoRecurso (
-    ProyectoID decimal(18,0) NOT NULL REFERENCES tblProyecto (ProyectoID),
-    RecursoID uniqueidentifier NOT NULL REFERENCES tblRecurso (RecursoID),
+    ProyectoID decimal(18,0) NOT NULL REFERENCES tblProyecto (ProyectoID) ON DELETE CASCADE,
+    RecursoID uniqueidentifier NOT NULL REFERENCES tblRecurso (RecursoID) ON DELETE CASCADE,
     PRIMARY KEY (ProyectoID, RecursoID)
 );
 
@@ -326,3 +326,103 @@ VALUES (X'E004253F894FD3119A0C0305E82C3301', '00000000T', 'Administrador', 'Dalt
         NULL, 'admin@daltano.local', 0, '3366CC', 0);
 
 COMMIT;
+
+-- Procedimientos de los informes (Visor): un parámetro ausente (NULL) no filtra
+INSERT INTO sys_procedures (name, definition) VALUES
+('spFichaProyectos', '
+SELECT p.Nombre AS Proyecto, c.Nombre AS Cliente, e.Nombre AS Estado, p.Descripcion,
+       p.FechaInicio, p.FechaFin, p.FechaCerrado, p.ImporteTotal,
+       (SELECT COUNT(*) FROM tblFase f WHERE f.ProyectoID = p.ProyectoID) AS Fases,
+       (SELECT COUNT(*) FROM tblTarea t JOIN tblFase f ON f.FaseID = t.FaseID WHERE f.ProyectoID = p.ProyectoID) AS Tareas,
+       COALESCE((SELECT SUM(f.Horas) FROM tblFase f WHERE f.ProyectoID = p.ProyectoID), 0) AS HorasPrevistas,
+       COALESCE((SELECT SUM(h.Horas) FROM tblHora h JOIN tblTarea t ON t.TareaID = h.TareaID
+                 JOIN tblFase f ON f.FaseID = t.FaseID WHERE f.ProyectoID = p.ProyectoID), 0) AS HorasReales
+FROM tblProyecto p
+JOIN tblCliente c ON c.ClienteID = p.ClienteID
+JOIN tblEstado e ON e.EstadoID = p.EstadoID
+WHERE p.ProyectoID = @ProyectoID'),
+('spCumplimientoProyectos', '
+SELECT p.Nombre AS Proyecto, f.Nombre AS Fase, f.Horas AS HorasPrevistas,
+       COALESCE((SELECT SUM(h.Horas) FROM tblHora h JOIN tblTarea t ON t.TareaID = h.TareaID WHERE t.FaseID = f.FaseID), 0) AS HorasReales,
+       (SELECT COUNT(*) FROM tblTarea t WHERE t.FaseID = f.FaseID) AS Tareas,
+       (SELECT COUNT(*) FROM tblTarea t JOIN tblEstado e ON e.EstadoID = t.EstadoID
+        WHERE t.FaseID = f.FaseID AND e.Nombre = ''Finalizada'') AS TareasFinalizadas,
+       COALESCE((SELECT ROUND(AVG(t.Progreso)) FROM tblTarea t WHERE t.FaseID = f.FaseID), 0) AS Cumplimiento
+FROM tblFase f
+JOIN tblProyecto p ON p.ProyectoID = f.ProyectoID
+WHERE f.ProyectoID = @ProyectoID
+ORDER BY f.OrdenPresentacion, f.FaseID'),
+('spListaDocumentosProyectos', '
+SELECT p.Nombre AS Proyecto, ca.Nombre AS Categoria, sc.Nombre AS SubCategoria, a.Nombre AS Archivo,
+       a.Observaciones, a.FechaAlta
+FROM tblArchivo a
+JOIN tblProyecto p ON p.ProyectoID = a.ProyectoID
+JOIN tblArchivoSubCategoria sc ON sc.SubCategoriaID = a.SubCategoriaID
+JOIN tblArchivoCategoria ca ON ca.CategoriaID = sc.CategoriaID
+WHERE a.ProyectoID = @ProyectoID
+ORDER BY ca.OrdenPresentacion, sc.OrdenPresentacion, a.Nombre'),
+('spListaProyectos', '
+SELECT c.Nombre AS Cliente, p.Nombre AS Proyecto, e.Nombre AS Estado, p.FechaInicio, p.FechaFin,
+       p.FechaCerrado, p.ImporteTotal
+FROM tblProyecto p
+JOIN tblCliente c ON c.ClienteID = p.ClienteID
+JOIN tblEstado e ON e.EstadoID = p.EstadoID
+WHERE (@ProyectoID IS NULL OR p.ProyectoID = @ProyectoID)
+  AND (@FechaInicioDesde IS NULL OR date(p.FechaInicio) >= date(@FechaInicioDesde))
+  AND (@FechaInicioHasta IS NULL OR date(p.FechaInicio) <= date(@FechaInicioHasta))
+  AND (@FechaFinDesde IS NULL OR date(p.FechaFin) >= date(@FechaFinDesde))
+  AND (@FecheFinHasta IS NULL OR date(p.FechaFin) <= date(@FecheFinHasta))
+  AND (@FechaCerradoDesde IS NULL OR date(p.FechaCerrado) >= date(@FechaCerradoDesde))
+  AND (@FechaCerradoHasta IS NULL OR date(p.FechaCerrado) <= date(@FechaCerradoHasta))
+  AND (@EstadoID IS NULL OR p.EstadoID = @EstadoID)
+  AND (@Recurso IS NULL OR p.ProyectoID IN (SELECT pr.ProyectoID FROM tblProyectoRecurso pr WHERE pr.RecursoID = @Recurso))
+ORDER BY c.Nombre, p.Nombre'),
+('spListaProyectosDesvios', '
+SELECT Cliente, Proyecto, Estado, ImporteTotal, HorasPrevistas, HorasReales, HorasReales - HorasPrevistas AS DesvioHoras,
+       CosteHoras, Gastos, ImporteTotal - CosteHoras - Gastos AS Desvio
+FROM (SELECT c.Nombre AS Cliente, p.Nombre AS Proyecto, e.Nombre AS Estado, p.ImporteTotal,
+             COALESCE((SELECT SUM(f.Horas) FROM tblFase f WHERE f.ProyectoID = p.ProyectoID), 0) AS HorasPrevistas,
+             COALESCE((SELECT SUM(h.Horas) FROM tblHora h JOIN tblTarea t ON t.TareaID = h.TareaID
+                       JOIN tblFase f ON f.FaseID = t.FaseID WHERE f.ProyectoID = p.ProyectoID), 0) AS HorasReales,
+             COALESCE((SELECT SUM(h.Horas * r.CosteHora) FROM tblHora h JOIN tblRecurso r ON r.RecursoID = h.RecursoID
+                       JOIN tblTarea t ON t.TareaID = h.TareaID JOIN tblFase f ON f.FaseID = t.FaseID
+                       WHERE f.ProyectoID = p.ProyectoID), 0) AS CosteHoras,
+             COALESCE((SELECT SUM(gr.Importe) FROM tblGastoRecurso gr JOIN tblGasto g ON g.GastoID = gr.GastoID
+                       WHERE g.ProyectoID = p.ProyectoID), 0) AS Gastos
+      FROM tblProyecto p
+      JOIN tblCliente c ON c.ClienteID = p.ClienteID
+      JOIN tblEstado e ON e.EstadoID = p.EstadoID
+      WHERE (@ProyectoID IS NULL OR p.ProyectoID = @ProyectoID)
+        AND (@FechaInicioDesde IS NULL OR date(p.FechaInicio) >= date(@FechaInicioDesde))
+        AND (@FechaInicioHasta IS NULL OR date(p.FechaInicio) <= date(@FechaInicioHasta))
+        AND (@FechaFinDesde IS NULL OR date(p.FechaFin) >= date(@FechaFinDesde))
+        AND (@FecheFinHasta IS NULL OR date(p.FechaFin) <= date(@FecheFinHasta))
+        AND (@FechaCerradoDesde IS NULL OR date(p.FechaCerrado) >= date(@FechaCerradoDesde))
+        AND (@FechaCerradoHasta IS NULL OR date(p.FechaCerrado) <= date(@FechaCerradoHasta))
+        AND (@EstadoID IS NULL OR p.EstadoID = @EstadoID)
+        AND (@Recurso IS NULL OR p.ProyectoID IN (SELECT pr.ProyectoID FROM tblProyectoRecurso pr WHERE pr.RecursoID = @Recurso)))
+ORDER BY Cliente, Proyecto'),
+('spListaTareas', '
+SELECT c.Nombre AS Cliente, p.Nombre AS Proyecto, f.Nombre AS Fase, t.Asunto,
+       r.Nombre || '' '' || r.PrimerApellido || COALESCE('' '' || r.SegundoApellido, '''') AS Responsable,
+       pr.Nombre AS Prioridad, e.Nombre AS Estado, t.Progreso, t.FechaInicio, t.FechaPrevisionFin, t.FechaFin
+FROM tblTarea t
+JOIN tblFase f ON f.FaseID = t.FaseID
+JOIN tblProyecto p ON p.ProyectoID = f.ProyectoID
+JOIN tblCliente c ON c.ClienteID = p.ClienteID
+JOIN tblRecurso r ON r.RecursoID = t.RecursoID
+JOIN tblPrioridad pr ON pr.PrioridadID = t.PrioridadID
+JOIN tblEstado e ON e.EstadoID = t.EstadoID
+WHERE (@ProyectoID IS NULL OR f.ProyectoID = @ProyectoID)
+  AND (@Responsable IS NULL OR t.RecursoID = @Responsable)
+  AND (@FechaInicioDesde IS NULL OR date(t.FechaInicio) >= date(@FechaInicioDesde))
+  AND (@FechaInicioHasta IS NULL OR date(t.FechaInicio) <= date(@FechaInicioHasta))
+  AND (@FechaFinDesde IS NULL OR date(t.FechaFin) >= date(@FechaFinDesde))
+  AND (@FechaFinHasta IS NULL OR date(t.FechaFin) <= date(@FechaFinHasta))
+  AND (@FechaPrevisionDesde IS NULL OR date(t.FechaPrevisionFin) >= date(@FechaPrevisionDesde))
+  AND (@FechaPrevisionHasta IS NULL OR date(t.FechaPrevisionFin) <= date(@FechaPrevisionHasta))
+  AND (@EstadoID IS NULL OR t.EstadoID = @EstadoID)
+  AND (@PrioridadID IS NULL OR t.PrioridadID = @PrioridadID)
+  AND (@Recurso IS NULL OR t.RecursoID = @Recurso
+       OR f.ProyectoID IN (SELECT x.ProyectoID FROM tblProyectoRecurso x WHERE x.RecursoID = @Recurso))
+ORDER BY c.Nombre, p.Nombre, t.FechaInicio, t.Asunto');

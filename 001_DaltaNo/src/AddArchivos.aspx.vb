@@ -122,8 +122,8 @@ Public Class AddArchivos
             If (AsyncFileUploadArchivo.HasFile) Then
                 ubicacion += "\" & IO.Path.GetFileName(AsyncFileUploadArchivo.FileName)
                 AsyncFileUploadArchivo.SaveAs(ubicacion)
-                'Borrar Archivo Fisico
-                System.IO.File.Delete(ArchivoActual.Ubicacion)
+                'Borrar Archivo Fisico anterior, si no es el que se acaba de guardar
+                If Not ArchivoActual.Ubicacion.Equals(ubicacion) Then System.IO.File.Delete(ArchivoActual.Ubicacion)
             Else
                 'Si no se adjunta archivo para modificar y se realiza algún cambio en la ruta
                 Dim ubicacionUltimoArchivo() As String = ArchivoActual.Ubicacion.Split("\"c)

@@ -52,6 +52,20 @@ Public Class NumericUpDownExtender
     Public Property Minimum As Double
     Public Property Maximum As Double
     Public Property [Step] As Double = 1
+    Public Property TargetButtonUpID As String
+    Public Property TargetButtonDownID As String
+
+    ' The up and down buttons change the number in the browser, within Minimum and Maximum.
+    Protected Overrides Sub OnPreRender(e As EventArgs)
+        MyBase.OnPreRender(e)
+        Dim t = TargetControl()
+        For Each b In {New With {.ID = TargetButtonUpID, .Paso = [Step]}, New With {.ID = TargetButtonDownID, .Paso = -[Step]}}
+            Dim boton = If(String.IsNullOrEmpty(b.ID), Nothing, TryCast(NamingContainer.FindControl(b.ID), WebControl))
+            If t Is Nothing OrElse boton Is Nothing Then Continue For
+            boton.Attributes("onclick") = String.Format(Globalization.CultureInfo.InvariantCulture,
+                "var t=document.getElementById('{0}');t.value=Math.min({2},Math.max({1},(parseFloat(t.value)||0)+({3})));return false;", t.ClientID, Minimum, Maximum, b.Paso)
+        Next
+    End Sub
 End Class
 
 ''' <summary>Asks the user to confirm before the target button posts back.</summary>
@@ -116,7 +130,8 @@ Public Class ToolkitScriptManager
     Inherits ScriptManager
 End Class
 
-''' <summary>File upload: receives the posted file of the form and saves it for real.</summary>
+''' <summary>File upload: receives the posted file of the form and saves it for real. A partial postback
+''' carries no file: a page posts it from an UpdatePanel through a PostBackTrigger.</summary>
 Public Class AsyncFileUpload
     Inherits FileUpload
 

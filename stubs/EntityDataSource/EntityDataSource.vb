@@ -21,8 +21,6 @@ Namespace System.Web.UI.WebControls
         Public Property EntitySetName As String
         Public Property EntityTypeFilter As String
         Public Property [Select] As String
-        Public Property Where As String
-        Public Property OrderBy As String
         Public Property AutoGenerateWhereClause As Boolean
         Public Property AutoPage As Boolean = True
         Public Property AutoSort As Boolean = True
@@ -30,6 +28,27 @@ Namespace System.Web.UI.WebControls
         Public Property EnableDelete As Boolean
         Public Property EnableInsert As Boolean
         Public Property EnableUpdate As Boolean
+
+        ' Where and OrderBy live in view state, as the parameters do, so later postbacks keep the query.
+        Public Property Where As String
+            Get
+                Return CStr(ViewState("Where"))
+            End Get
+            Set(value As String)
+                ViewState("Where") = value
+                RaiseDataSourceChangedEvent(EventArgs.Empty)
+            End Set
+        End Property
+
+        Public Property OrderBy As String
+            Get
+                Return CStr(ViewState("OrderBy"))
+            End Get
+            Set(value As String)
+                ViewState("OrderBy") = value
+                RaiseDataSourceChangedEvent(EventArgs.Empty)
+            End Set
+        End Property
 
         <PersistenceMode(PersistenceMode.InnerProperty)>
         Public ReadOnly Property WhereParameters As ParameterCollection
@@ -53,11 +72,31 @@ Namespace System.Web.UI.WebControls
             AddHandler _whereParameters.ParametersChanged, Sub() RaiseDataSourceChangedEvent(EventArgs.Empty)
         End Sub
 
+        Protected Overrides Sub TrackViewState()
+            MyBase.TrackViewState()
+            CType(_whereParameters, IStateManager).TrackViewState()
+        End Sub
+
+        Protected Overrides Function SaveViewState() As Object
+            Return New Pair(MyBase.SaveViewState(), CType(_whereParameters, IStateManager).SaveViewState())
+        End Function
+
+        Protected Overrides Sub LoadViewState(savedState As Object)
+            Dim estado = CType(savedState, Pair)
+            MyBase.LoadViewState(estado.First)
+            If estado.Second IsNot Nothing Then CType(_whereParameters, IStateManager).LoadViewState(estado.Second)
+        End Sub
+
         Friend Function CreateContext() As ObjectContext
             If Not String.IsNullOrEmpty(ContextTypeName) Then
                 Return CType(Activator.CreateInstance(System.Web.Compilation.BuildManager.GetType(ContextTypeName, True)), ObjectContext)
             End If
-            Return New ObjectContext(ConnectionString) With {.DefaultContainerName = DefaultContainerName}
+            Dim contexto As New ObjectContext(ConnectionString) With {.DefaultContainerName = DefaultContainerName}
+            ' Los tipos del modelo se cargan de los ensamblados que lo declaran
+            For Each ensamblado In AppDomain.CurrentDomain.GetAssemblies()
+                If ensamblado.IsDefined(GetType(System.Data.Objects.DataClasses.EdmSchemaAttribute), False) Then contexto.MetadataWorkspace.LoadFromAssembly(ensamblado)
+            Next
+            Return contexto
         End Function
 
         Friend Function ParameterValues() As Collections.Specialized.IOrderedDictionary

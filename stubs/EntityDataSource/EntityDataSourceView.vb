@@ -46,31 +46,37 @@ Namespace System.Web.UI.WebControls
                     projection = String.Join(", ", entitySet.ElementType.Properties.Select(Function(p) "it.[" & p.Name & "]"))
                 End If
                 Dim from = " FROM [" & container & "].[" & _owner.EntitySetName & "] AS it"
-                Dim where = If(String.IsNullOrEmpty(_owner.Where), "", " WHERE " & _owner.Where)
-                Dim parameters = New List(Of ObjectParameter)
                 Dim values = _owner.ParameterValues()
-                For Each key As String In values.Keys
-                    If values(key) IsNot Nothing AndAlso (String.IsNullOrEmpty(_owner.Where) OrElse _owner.Where.Contains("@" & key)) Then
-                        parameters.Add(New ObjectParameter(key, values(key)))
-                    End If
-                Next
-                If arguments.RetrieveTotalRowCount Then
-                    Dim counter = context.CreateQuery(Of Integer)("SELECT VALUE COUNT(1)" & from & where, parameters.Select(Function(p) New ObjectParameter(p.Name, p.Value)).ToArray())
-                    arguments.TotalRowCount = counter.First()
+                Dim condition = _owner.Where
+                If _owner.AutoGenerateWhereClause Then
+                    condition = String.Join(" AND ", values.Keys.Cast(Of String).Where(Function(k) values(k) IsNot Nothing).Select(Function(k) "it.[" & k & "] = @" & k))
                 End If
-                Dim order = If(Not String.IsNullOrEmpty(arguments.SortExpression), SortClause(arguments.SortExpression), _owner.OrderBy)
+                Dim where = If(String.IsNullOrEmpty(condition), "", " WHERE " & condition)
+                ' Only the parameters the condition names go to the query; a typed one with no value (an
+                ' empty list) goes as a typed null, which matches no row
+                Dim parameters = values.Keys.Cast(Of String).Where(Function(k) (values(k) IsNot Nothing OrElse _owner.WhereParameters(k).Type <> TypeCode.Empty) AndAlso where.Contains("@" & k)).ToList()
+                Dim build = Function() parameters.Select(Function(k) If(values(k) Is Nothing, New ObjectParameter(k, Type.GetType("System." & _owner.WhereParameters(k).Type.ToString())), New ObjectParameter(k, values(k)))).ToArray()
+                If arguments.RetrieveTotalRowCount Then
+                    arguments.TotalRowCount = context.CreateQuery(Of Integer)("SELECT VALUE COUNT(1)" & from & where, build()).First()
+                    ' A page past the end (a new search from a later page) gives the last page, where GridView moves its index
+                    If arguments.MaximumRows > 0 AndAlso arguments.StartRowIndex >= arguments.TotalRowCount AndAlso arguments.TotalRowCount > 0 Then
+                        arguments.StartRowIndex = (arguments.TotalRowCount - 1) \ arguments.MaximumRows * arguments.MaximumRows
+                    End If
+                End If
+                Dim order = If(Not String.IsNullOrEmpty(arguments.SortExpression), SortClause(arguments.SortExpression, String.IsNullOrEmpty(_owner.Select)), _owner.OrderBy)
                 If String.IsNullOrEmpty(order) AndAlso arguments.MaximumRows > 0 Then order = projection.Split(","c)(0).Split(New String() {" AS "}, StringSplitOptions.None)(0)
                 Dim esql = "SELECT " & projection & from & where & If(String.IsNullOrEmpty(order), "", " ORDER BY " & order)
                 If arguments.MaximumRows > 0 Then esql &= " SKIP " & arguments.StartRowIndex & " LIMIT " & arguments.MaximumRows
-                Return context.CreateQuery(Of DbDataRecord)(esql, parameters.ToArray()).ToList()
+                Return context.CreateQuery(Of DbDataRecord)(esql, build()).ToList()
             End Using
         End Function
 
-        ''' <summary>GridView's "Name DESC" on a column becomes "it.[Name] DESC".</summary>
-        Private Shared Function SortClause(sortExpression As String) As String
+        ''' <summary>GridView's "Name DESC" on a column becomes "it.[Name] DESC" (or "[Name] DESC", the
+        ''' column of the Select).</summary>
+        Private Shared Function SortClause(sortExpression As String, entityColumns As Boolean) As String
             Return String.Join(", ", sortExpression.Split(","c).Select(Function(part)
                                                                            Dim words = part.Trim().Split(" "c)
-                                                                           Dim column = If(words(0).Contains("."), words(0), "it.[" & words(0) & "]")
+                                                                           Dim column = If(words(0).Contains("."), words(0), If(entityColumns, "it.", "") & "[" & words(0) & "]")
                                                                            Return column & If(words.Length > 1, " " & words(1), "")
                                                                        End Function))
         End Function

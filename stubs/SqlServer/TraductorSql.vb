@@ -13,6 +13,9 @@ Public Module TraductorSql
         ' Las sentencias que EF separa con saltos de linea
         s = Regex.Replace(s, "\r?\n(select|update|insert|delete)\b", ";" & vbLf & "$1", RegexOptions.IgnoreCase)
         s = Regex.Replace(s, "\bN'", "'")
+        ' Concatenacion de cadenas: un + junto a un literal de texto
+        s = Regex.Replace(s, "('(?:[^']|'')*')\s*\+", "$1 ||")
+        s = Regex.Replace(s, "\+\s*('(?:[^']|'')*')", "|| $1")
         s = Regex.Replace(s, "scope_identity\(\)", "last_insert_rowid()", RegexOptions.IgnoreCase)
         s = Regex.Replace(s, "@@ROWCOUNT", "changes()", RegexOptions.IgnoreCase)
         s = Regex.Replace(s, "\bCOUNT_BIG\(", "COUNT(", RegexOptions.IgnoreCase)

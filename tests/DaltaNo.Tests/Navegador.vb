@@ -8,6 +8,8 @@ Imports System.Text.RegularExpressions
 Public Class Navegador
 
     Private ReadOnly cookies As New CookieContainer()
+    Private Const Limite As String = "----DaltaNoPruebas"
+    Private archivo As String()
     Public Property Url As Uri = New Uri(SitioFixture.Url)
     Public Property Html As String = ""
     Public Property Estado As HttpStatusCode
@@ -26,6 +28,12 @@ Public Class Navegador
     ' Raises __doPostBack(destino, argumento), as LinkButtons, GridView commands and the Calendar do.
     Public Function Evento(destino As String, argumento As String, ParamArray campos() As String) As String
         Return Enviar(campos, "__EVENTTARGET", Nombre(destino), "__EVENTARGUMENT", argumento)
+    End Function
+
+    ' Pulsar that also posts a text file (nombre, texto) in the file field campo, as multipart/form-data.
+    Public Function Subir(boton As String, campo As String, nombre As String, texto As String, ParamArray campos() As String) As String
+        archivo = {campo, nombre, texto}
+        Return Pulsar(boton, campos)
     End Function
 
     Public Function IniciarSesion(usuario As String, clave As String) As String
@@ -71,6 +79,17 @@ Public Class Navegador
         Return corto
     End Function
 
+    ' The urlencoded form datos as multipart/form-data, with the file to upload in its field.
+    Private Function Multiparte(datos As String) As String
+        Dim campo As String = Nombre(archivo(0))
+        Dim parte = Function(n As String, cabecera As String, valor As String) "--" & Limite & vbCrLf & "Content-Disposition: form-data; name=""" & n & """" & cabecera & vbCrLf & vbCrLf & valor & vbCrLf
+        Dim cuerpo As String = String.Concat(datos.Split("&"c).Select(Function(c) c.Split("="c).Select(AddressOf WebUtility.UrlDecode).ToArray()).
+                                             Where(Function(c) c(0) <> campo).Select(Function(c) parte(c(0), "", c(1))))
+        cuerpo &= parte(campo, "; filename=""" & archivo(1) & """" & vbCrLf & "Content-Type: text/plain", archivo(2)) & "--" & Limite & "--" & vbCrLf
+        archivo = Nothing
+        Return cuerpo
+    End Function
+
     Private Shared Function Atributos(etiqueta As String) As Dictionary(Of String, String)
         Dim a As New Dictionary(Of String, String)
         For Each m As Match In Regex.Matches(etiqueta, "([\w:-]+)=""([^""]*)""")
@@ -85,6 +104,10 @@ Public Class Navegador
         If datos IsNot Nothing Then
             peticion.Method = "POST"
             peticion.ContentType = "application/x-www-form-urlencoded"
+            If archivo IsNot Nothing Then
+                peticion.ContentType = "multipart/form-data; boundary=" & Limite
+                datos = Multiparte(datos)
+            End If
             Using escritor As New StreamWriter(peticion.GetRequestStream())
                 escritor.Write(datos)
             End Using
