@@ -1,3 +1,7 @@
+Imports System.Configuration
+Imports System.Data.Common
+Imports System.Security.Cryptography
+Imports System.Text
 Imports GarviLia.Definiciones.Clientes
 Imports GarviLia.Definiciones.Estados
 Imports GarviLia.Definiciones.Prioridades
@@ -10,6 +14,32 @@ Imports GarviLia.Tareas
 Public Module Datos
 
     Public ReadOnly Admin As New Guid("3f2504e0-4f89-11d3-9a0c-0305e82c3301")
+    Public Const Clave As String = "Clave.2026"
+
+    ' La cuenta de acceso de recurso (usuario, contraseña Clave) con el perfil rol, en la base de DALTANO_DATA.
+    Public Sub NuevaCuenta(recurso As Recurso, usuario As String, rol As String)
+        Dim hash = Convert.ToBase64String(SHA256.Create().ComputeHash(Encoding.UTF8.GetBytes("sal" & Clave)))
+        Ejecutar("INSERT INTO aspnet_Users (UserId, UserName, Email, Password, PasswordSalt, CreateDate) VALUES (@p0, @p1, @p2, @p3, 'sal', @p4)",
+                 recurso.RecursoID, usuario, recurso.Email, hash, Now.ToString("yyyy-MM-dd HH:mm:ss"))
+        Ejecutar("INSERT INTO aspnet_UsersInRoles (UserId, RoleName) VALUES (@p0, @p1)", recurso.RecursoID, rol)
+    End Sub
+
+    Private Sub Ejecutar(sql As String, ParamArray valores() As Object)
+        Using c As DbConnection = DbProviderFactories.GetFactory("DaltaNo.SqlServer").CreateConnection()
+            c.ConnectionString = ConfigurationManager.ConnectionStrings("DaltaNoReporting").ConnectionString
+            c.Open()
+            Using orden As DbCommand = c.CreateCommand()
+                orden.CommandText = sql
+                For i As Integer = 0 To valores.Length - 1
+                    Dim parametro As DbParameter = orden.CreateParameter()
+                    parametro.ParameterName = "@p" & i
+                    parametro.Value = valores(i)
+                    orden.Parameters.Add(parametro)
+                Next
+                orden.ExecuteNonQuery()
+            End Using
+        End Using
+    End Sub
 
     ' Un proyecto nuevo, pendiente, de un cliente nuevo.
     Public Function NuevoProyecto(bd As BaseDeDatos) As Proyecto

@@ -1,8 +1,5 @@
 Imports System.Configuration
-Imports System.Data.Common
 Imports System.Net
-Imports System.Security.Cryptography
-Imports System.Text
 Imports System.Text.RegularExpressions
 Imports GarviLia.Definiciones.Clientes
 Imports GarviLia.Definiciones.Estados
@@ -17,7 +14,6 @@ Imports GarviLia.Recursos
 <Collection("Sitio")>
 Public Class ProyectosPaginasTests
 
-    Private Const Clave As String = "Clave.2026"
     Private ReadOnly marca As String = Guid.NewGuid().ToString("N").Substring(0, 8)
     Private ReadOnly conexion As String
     Private ReadOnly cliente As Cliente
@@ -146,29 +142,9 @@ Public Class ProyectosPaginasTests
     Private Function NuevoUsuario(nombre As String, rol As String) As Recurso
         Dim recurso As New Recurso(Guid.NewGuid(), "11111111H", nombre, "Prueba", "", nombre.ToLower() & marca & "@daltano.local", 20, "CC3333", False)
         Call New GestorRecurso(conexion).AñadirRecurso(recurso)
-        Dim hash = Convert.ToBase64String(SHA256.Create().ComputeHash(Encoding.UTF8.GetBytes("sal" & Clave)))
-        Ejecutar("INSERT INTO aspnet_Users (UserId, UserName, Email, Password, PasswordSalt, CreateDate) VALUES (@p0, @p1, @p2, @p3, 'sal', @p4)",
-                 recurso.RecursoID, nombre & marca, recurso.Email, hash, Now.ToString("yyyy-MM-dd HH:mm:ss"))
-        Ejecutar("INSERT INTO aspnet_UsersInRoles (UserId, RoleName) VALUES (@p0, @p1)", recurso.RecursoID, rol)
+        NuevaCuenta(recurso, nombre & marca, rol)
         Return recurso
     End Function
-
-    Private Sub Ejecutar(sql As String, ParamArray valores() As Object)
-        Using c As DbConnection = DbProviderFactories.GetFactory("DaltaNo.SqlServer").CreateConnection()
-            c.ConnectionString = ConfigurationManager.ConnectionStrings("DaltaNoReporting").ConnectionString
-            c.Open()
-            Using orden As DbCommand = c.CreateCommand()
-                orden.CommandText = sql
-                For i As Integer = 0 To valores.Length - 1
-                    Dim parametro As DbParameter = orden.CreateParameter()
-                    parametro.ParameterName = "@p" & i
-                    parametro.Value = valores(i)
-                    orden.Parameters.Add(parametro)
-                Next
-                orden.ExecuteNonQuery()
-            End Using
-        End Using
-    End Sub
 
     ' Signs in; the start page is My projects.
     Private Function Entrar(recurso As Recurso) As Navegador

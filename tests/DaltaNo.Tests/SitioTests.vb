@@ -1,7 +1,4 @@
 Imports System.Configuration
-Imports System.Data.Common
-Imports System.Security.Cryptography
-Imports System.Text
 Imports System.Text.RegularExpressions
 Imports GarviLia.Definiciones.Clientes
 Imports GarviLia.Definiciones.Estados
@@ -16,7 +13,6 @@ Imports GarviLia.Tareas
 <Collection("Sitio")>
 Public Class SitioTests
 
-    Private Const Clave As String = "Clave.2026"
     Private Const Calendario As String = "ctl00$LeftContent$MenuLateral$CalendarioTareas"
     Private ReadOnly marca As String = Guid.NewGuid().ToString("N").Substring(0, 8)
     Private ReadOnly conexion As String
@@ -114,10 +110,7 @@ Public Class SitioTests
         Dim nombre = "Usuario" & Guid.NewGuid().ToString("N").Substring(0, 8)
         Dim recurso As New Recurso(Guid.NewGuid(), "11111111H", nombre, "Prueba", "", nombre & "@daltano.local", 20, "CC3333", False)
         Call New GestorRecurso(conexion).AñadirRecurso(recurso)
-        Dim hash = Convert.ToBase64String(SHA256.Create().ComputeHash(Encoding.UTF8.GetBytes("sal" & Clave)))
-        Ejecutar("INSERT INTO aspnet_Users (UserId, UserName, Email, Password, PasswordSalt, CreateDate) VALUES (@p0, @p1, @p2, @p3, 'sal', @p4)",
-                 recurso.RecursoID, nombre, recurso.Email, hash, Now.ToString("yyyy-MM-dd HH:mm:ss"))
-        Ejecutar("INSERT INTO aspnet_UsersInRoles (UserId, RoleName) VALUES (@p0, @p1)", recurso.RecursoID, rol)
+        NuevaCuenta(recurso, nombre, rol)
         Return recurso
     End Function
 
@@ -134,22 +127,5 @@ Public Class SitioTests
         Call New GestorTarea(conexion).AñadirTarea(tarea)
         Return tarea
     End Function
-
-    Private Sub Ejecutar(sql As String, ParamArray valores() As Object)
-        Using c As DbConnection = DbProviderFactories.GetFactory("DaltaNo.SqlServer").CreateConnection()
-            c.ConnectionString = ConfigurationManager.ConnectionStrings("DaltaNoReporting").ConnectionString
-            c.Open()
-            Using orden As DbCommand = c.CreateCommand()
-                orden.CommandText = sql
-                For i As Integer = 0 To valores.Length - 1
-                    Dim parametro As DbParameter = orden.CreateParameter()
-                    parametro.ParameterName = "@p" & i
-                    parametro.Value = valores(i)
-                    orden.Parameters.Add(parametro)
-                Next
-                orden.ExecuteNonQuery()
-            End Using
-        End Using
-    End Sub
 
 End Class
