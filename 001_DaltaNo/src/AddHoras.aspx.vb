@@ -6,14 +6,14 @@ Imports System.Configuration
 Public Class AddHoras
     Inherits System.Web.UI.Page
 
-    Private ReadOnly Conexion As String = ConfigurationManager.ConnectionStrings("DaltaNoEntities").ConnectionString
-
     Private Sub Page_Init(sender As Object, e As System.EventArgs) Handles Me.Init
         Try
             '/Creación de variable de sesión para el control de recurso a filtrar en los GridView de horas
             Session("RecursoID") = CType(Session("CurrentUser"), Recurso).RecursoID
         Catch ex As Exception
-            MostrarError(ex)
+            CType(Master.FindControl("MsgBoxExcepcion"), MsgBoxException).cTextoCabecera = ex.GetType.ToString
+            CType(Master.FindControl("MsgBoxExcepcion"), MsgBoxException).cTextoExcepcion = ex.Message
+            CType(Master.FindControl("MsgBoxExcepcion").FindControl("ModalPopupExtenderPanel"), AjaxControlToolkit.ModalPopupExtender).Show()
         End Try
     End Sub
 
@@ -28,10 +28,12 @@ Public Class AddHoras
 
                 If Not IsNothing(Request.QueryString("HoraID")) Then
                     'Si la página se accede en modo modificación: cada lista se enlaza antes de fijar su valor
-                    Dim Hora As Hora = New GestorHora(Conexion).ObtenerHora(CLng(Request.QueryString("HoraID")))
+                    Dim GestorHoras As New GestorHora(ConfigurationManager.ConnectionStrings("DaltaNoEntities").ConnectionString)
+                    Dim GestorTareas As New GestorTarea(ConfigurationManager.ConnectionStrings("DaltaNoEntities").ConnectionString)
+                    Dim Hora As Hora = GestorHoras.ObtenerHora(CLng(Request.QueryString("HoraID")))
                     TextBoxFecha.Text = Hora.Fecha
                     DropDownListClientes.DataBind()
-                    DropDownListClientes.SelectedValue = New GestorTarea(Conexion).ClienteID(Hora.Tarea.Fase.ProyectoID)
+                    DropDownListClientes.SelectedValue = GestorTareas.ClienteID(Hora.Tarea.Fase.ProyectoID)
                     DropDownListProyectos.DataBind()
                     DropDownListProyectos.SelectedValue = Hora.Tarea.Fase.ProyectoID
                     DropDownListFases.DataBind()
@@ -45,7 +47,9 @@ Public Class AddHoras
                 End If
             End If
         Catch ex As Exception
-            MostrarError(ex)
+            CType(Master.FindControl("MsgBoxExcepcion"), MsgBoxException).cTextoCabecera = ex.GetType.ToString
+            CType(Master.FindControl("MsgBoxExcepcion"), MsgBoxException).cTextoExcepcion = ex.Message
+            CType(Master.FindControl("MsgBoxExcepcion").FindControl("ModalPopupExtenderPanel"), AjaxControlToolkit.ModalPopupExtender).Show()
         End Try
     End Sub
 
@@ -60,26 +64,33 @@ Public Class AddHoras
 
     Private Sub ButtonGuardar_Click(sender As Object, e As System.EventArgs) Handles ButtonGuardar.Click
         Try
-            Dim Hora As New Hora(0, CDate(TextBoxFecha.Text), New GestorTarea(Conexion).ObtenerTarea(CLng(DropDownListTareas.SelectedValue)), CType(Session("CurrentUser"), Recurso), CDbl(TextBoxHoras.Text), TextBoxObservaciones.Text)
-            Call New GestorHora(Conexion).AñadirHora(Hora)
+            Dim Gestor As New GestorHora(ConfigurationManager.ConnectionStrings("DaltaNoEntities").ConnectionString)
+            Dim GestorTareas As New GestorTarea(ConfigurationManager.ConnectionStrings("DaltaNoEntities").ConnectionString)
+            Dim Hora As New Hora(0, CDate(TextBoxFecha.Text), GestorTareas.ObtenerTarea(CLng(DropDownListTareas.SelectedValue)), CType(Session("CurrentUser"), Recurso), CDbl(TextBoxHoras.Text), TextBoxObservaciones.Text)
+            Gestor.AñadirHora(Hora)
             Response.Redirect("~/Pages/HorasGastos/AddHoras.aspx?date=" & CStr(Hora.Fecha))
         Catch ex As Exception
-            MostrarError(ex)
+            CType(Master.FindControl("MsgBoxExcepcion"), MsgBoxException).cTextoCabecera = ex.GetType.ToString
+            CType(Master.FindControl("MsgBoxExcepcion"), MsgBoxException).cTextoExcepcion = ex.Message
+            CType(Master.FindControl("MsgBoxExcepcion").FindControl("ModalPopupExtenderPanel"), AjaxControlToolkit.ModalPopupExtender).Show()
         End Try
     End Sub
 
     Private Sub ButtonModificar_Click(sender As Object, e As System.EventArgs) Handles ButtonModificar.Click
         Try
-            Dim Gestor As New GestorHora(Conexion)
+            Dim Gestor As New GestorHora(ConfigurationManager.ConnectionStrings("DaltaNoEntities").ConnectionString)
+            Dim GestorTareas As New GestorTarea(ConfigurationManager.ConnectionStrings("DaltaNoEntities").ConnectionString)
             Dim Hora As Hora = Gestor.ObtenerHora(CLng(Request.QueryString("HoraID")))
             Hora.Fecha = CDate(TextBoxFecha.Text)
-            Hora.Tarea = New GestorTarea(Conexion).ObtenerTarea(CLng(DropDownListTareas.SelectedValue))
+            Hora.Tarea = GestorTareas.ObtenerTarea(CLng(DropDownListTareas.SelectedValue))
             Hora.Horas = CDbl(TextBoxHoras.Text)
             Hora.Observaciones = TextBoxObservaciones.Text
             Gestor.ModificarHora(Hora)
             Response.Redirect("~/Pages/HorasGastos/AddHoras.aspx?date=" & CStr(Hora.Fecha))
         Catch ex As Exception
-            MostrarError(ex)
+            CType(Master.FindControl("MsgBoxExcepcion"), MsgBoxException).cTextoCabecera = ex.GetType.ToString
+            CType(Master.FindControl("MsgBoxExcepcion"), MsgBoxException).cTextoExcepcion = ex.Message
+            CType(Master.FindControl("MsgBoxExcepcion").FindControl("ModalPopupExtenderPanel"), AjaxControlToolkit.ModalPopupExtender).Show()
         End Try
     End Sub
 
@@ -93,20 +104,14 @@ Public Class AddHoras
                 Case "Modificar"
                     Response.Redirect("~/Pages/HorasGastos/AddHoras.aspx?HoraID=" & e.CommandArgument)
                 Case "Eliminar"
-                    Dim Gestor As New GestorHora(Conexion)
+                    Dim Gestor As New GestorHora(ConfigurationManager.ConnectionStrings("DaltaNoEntities").ConnectionString)
                     Gestor.EliminarHora(Gestor.ObtenerHora(CLng(e.CommandArgument)))
                     GridViewHoras.DataBind()
             End Select
         Catch ex As Exception
-            MostrarError(ex)
+            CType(Master.FindControl("MsgBoxExcepcion"), MsgBoxException).cTextoCabecera = ex.GetType.ToString
+            CType(Master.FindControl("MsgBoxExcepcion"), MsgBoxException).cTextoExcepcion = ex.Message
+            CType(Master.FindControl("MsgBoxExcepcion").FindControl("ModalPopupExtenderPanel"), AjaxControlToolkit.ModalPopupExtender).Show()
         End Try
-    End Sub
-
-    'Los errores se muestran en la ventana modal de la página maestra
-    Private Sub MostrarError(ex As Exception)
-        Dim MsgBox As MsgBoxException = CType(Master.FindControl("MsgBoxExcepcion"), MsgBoxException)
-        MsgBox.cTextoCabecera = ex.GetType().ToString
-        MsgBox.cTextoExcepcion = ex.Message
-        CType(MsgBox.FindControl("ModalPopupExtenderPanel"), AjaxControlToolkit.ModalPopupExtender).Show()
     End Sub
 End Class

@@ -1,4 +1,3 @@
-Imports System.Configuration.ConfigurationManager
 Imports GarviLia.Proyectos
 Imports GarviLia.Proyectos.Fases
 Imports GarviLia.Proyectos.Gastos
@@ -10,8 +9,6 @@ Imports GarviLia.Proyectos.Gastos
 Public Class AddProyecto
     Inherits System.Web.UI.Page
 
-    Private ReadOnly sConexion As String = ConnectionStrings("DaltaNoEntities").ConnectionString
-
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Try
             If Not IsPostBack Then
@@ -20,7 +17,8 @@ Public Class AddProyecto
                 TextBoxFechaInicio.Text = Today.ToShortDateString
 
                 If Not IsNothing(Request.QueryString("ProyectoID")) Then
-                    Dim proyecto As Proyecto = New GestorProyecto(sConexion).ObtenerProyecto(CLng(Request.QueryString("ProyectoID")))
+                    Dim gestor As New GestorProyecto(System.Configuration.ConfigurationManager.ConnectionStrings("DaltaNoEntities").ConnectionString)
+                    Dim proyecto As Proyecto = gestor.ObtenerProyecto(CLng(Request.QueryString("ProyectoID")))
 
                     With proyecto
                         TextBoxNombre.Text = .Nombre
@@ -42,13 +40,15 @@ Public Class AddProyecto
                 End If
             End If
         Catch ex As Exception
-            MostrarError(ex)
+            CType(Master.FindControl("MsgBoxExcepcion"), MsgBoxException).cTextoCabecera = ex.GetType.ToString
+            CType(Master.FindControl("MsgBoxExcepcion"), MsgBoxException).cTextoExcepcion = ex.Message
+            CType(Master.FindControl("MsgBoxExcepcion").FindControl("ModalPopupExtenderPanel"), AjaxControlToolkit.ModalPopupExtender).Show()
         End Try
     End Sub
 
     Private Sub ButtonGuardar_Click(sender As Object, e As EventArgs) Handles ButtonGuardar.Click
         Try
-            Dim gestor As New GestorProyecto(sConexion)
+            Dim gestor As New GestorProyecto(System.Configuration.ConfigurationManager.ConnectionStrings("DaltaNoEntities").ConnectionString)
             Dim proyecto As New Proyecto With {.FechaAlta = Today}
             LeerProyecto(proyecto)
             gestor.AñadirProyecto(proyecto)
@@ -58,28 +58,35 @@ Public Class AddProyecto
 
             Response.Redirect("~/Pages/Proyectos/Default.aspx?new=" & proyecto.ProyectoID)
         Catch ex As Exception
-            MostrarError(ex)
+            CType(Master.FindControl("MsgBoxExcepcion"), MsgBoxException).cTextoCabecera = ex.GetType.ToString
+            CType(Master.FindControl("MsgBoxExcepcion"), MsgBoxException).cTextoExcepcion = ex.Message
+            CType(Master.FindControl("MsgBoxExcepcion").FindControl("ModalPopupExtenderPanel"), AjaxControlToolkit.ModalPopupExtender).Show()
         End Try
     End Sub
 
     Private Sub ButtonModificar_Click(sender As Object, e As EventArgs) Handles ButtonModificar.Click
         Try
-            Dim gestor As New GestorProyecto(sConexion)
+            Dim gestor As New GestorProyecto(System.Configuration.ConfigurationManager.ConnectionStrings("DaltaNoEntities").ConnectionString)
             Dim proyecto As Proyecto = gestor.ObtenerProyecto(CLng(Request.QueryString("ProyectoID")))
             LeerProyecto(proyecto)
             gestor.ModificarProyecto(proyecto)
 
             Response.Redirect("~/Pages/Proyectos/Default.aspx?upd=" & proyecto.ProyectoID)
         Catch ex As Exception
-            MostrarError(ex)
+            CType(Master.FindControl("MsgBoxExcepcion"), MsgBoxException).cTextoCabecera = ex.GetType.ToString
+            CType(Master.FindControl("MsgBoxExcepcion"), MsgBoxException).cTextoExcepcion = ex.Message
+            CType(Master.FindControl("MsgBoxExcepcion").FindControl("ModalPopupExtenderPanel"), AjaxControlToolkit.ModalPopupExtender).Show()
         End Try
     End Sub
 
     Private Sub LeerProyecto(ByVal proyecto As Proyecto)
+        Dim gestorEstado As New GarviLia.Definiciones.Estados.GestorEstado(System.Configuration.ConfigurationManager.ConnectionStrings("DaltaNoEntities").ConnectionString)
+        Dim gestorCliente As New GarviLia.Definiciones.Clientes.GestorCliente(System.Configuration.ConfigurationManager.ConnectionStrings("DaltaNoEntities").ConnectionString)
+
         proyecto.Nombre = TextBoxNombre.Text
         proyecto.Descripcion = TextBoxDescripcion.Text
-        proyecto.Estado = New GarviLia.Definiciones.Estados.GestorEstado(sConexion).ObtenerEstado(CLng(DropDownListEstados.SelectedValue))
-        proyecto.Cliente = New GarviLia.Definiciones.Clientes.GestorCliente(sConexion).ObtenerCliente(CLng(DropDownListClientes.SelectedValue))
+        proyecto.Estado = gestorEstado.ObtenerEstado(CLng(DropDownListEstados.SelectedValue))
+        proyecto.Cliente = gestorCliente.ObtenerCliente(CLng(DropDownListClientes.SelectedValue))
         proyecto.FechaInicio = CDate(TextBoxFechaInicio.Text)
         proyecto.FechaFin = CDate(TextBoxFechaFin.Text)
         proyecto.ImporteTotal = CDbl(TextBoxImporte.Text)
@@ -91,14 +98,15 @@ Public Class AddProyecto
 #Region "Fases"
 
     Private Sub CargarFases()
-        GridViewFases.DataSource = New GestorFase(sConexion).ListarFasesPorProyecto(CLng(Request.QueryString("ProyectoID")))
+        Dim gestor As New GestorFase(System.Configuration.ConfigurationManager.ConnectionStrings("DaltaNoEntities").ConnectionString)
+        GridViewFases.DataSource = gestor.ListarFasesPorProyecto(CLng(Request.QueryString("ProyectoID")))
         GridViewFases.DataBind()
     End Sub
 
     ''' <summary>Añade la fase, o modifica la que se eligió con Modificar en la lista.</summary>
     Private Sub ButtonGuardarFase_Click(sender As Object, e As EventArgs) Handles ButtonGuardarFase.Click
         Try
-            Dim gestor As New GestorFase(sConexion)
+            Dim gestor As New GestorFase(System.Configuration.ConfigurationManager.ConnectionStrings("DaltaNoEntities").ConnectionString)
             Dim fase As New Fase(CLng(ViewState("FaseID")), CLng(Request.QueryString("ProyectoID")), TextBoxFaseNombre.Text, CDbl(TextBoxFaseHoras.Text), CInt(Val(TextBoxFaseOrden.Text)))
             If fase.FaseID = 0 Then gestor.AñadirFase(fase) Else gestor.ModificarFase(fase)
 
@@ -108,13 +116,15 @@ Public Class AddProyecto
             TextBoxFaseOrden.Text = ""
             CargarFases()
         Catch ex As Exception
-            MostrarError(ex)
+            CType(Master.FindControl("MsgBoxExcepcion"), MsgBoxException).cTextoCabecera = ex.GetType.ToString
+            CType(Master.FindControl("MsgBoxExcepcion"), MsgBoxException).cTextoExcepcion = ex.Message
+            CType(Master.FindControl("MsgBoxExcepcion").FindControl("ModalPopupExtenderPanel"), AjaxControlToolkit.ModalPopupExtender).Show()
         End Try
     End Sub
 
     Private Sub GridViewFases_RowCommand(sender As Object, e As GridViewCommandEventArgs) Handles GridViewFases.RowCommand
         Try
-            Dim gestor As New GestorFase(sConexion)
+            Dim gestor As New GestorFase(System.Configuration.ConfigurationManager.ConnectionStrings("DaltaNoEntities").ConnectionString)
             Dim fase As Fase = gestor.ObtenerFase(CLng(e.CommandArgument))
             Select Case e.CommandName
                 Case "Modificar"
@@ -127,7 +137,9 @@ Public Class AddProyecto
                     CargarFases()
             End Select
         Catch ex As Exception
-            MostrarError(ex)
+            CType(Master.FindControl("MsgBoxExcepcion"), MsgBoxException).cTextoCabecera = ex.GetType.ToString
+            CType(Master.FindControl("MsgBoxExcepcion"), MsgBoxException).cTextoExcepcion = ex.Message
+            CType(Master.FindControl("MsgBoxExcepcion").FindControl("ModalPopupExtenderPanel"), AjaxControlToolkit.ModalPopupExtender).Show()
         End Try
     End Sub
 
@@ -137,23 +149,27 @@ Public Class AddProyecto
 
     Private Sub ButtonAsociarRecurso_Click(sender As Object, e As EventArgs) Handles ButtonAsociarRecurso.Click
         Try
-            Dim gestor As New GestorProyecto(sConexion)
+            Dim gestor As New GestorProyecto(System.Configuration.ConfigurationManager.ConnectionStrings("DaltaNoEntities").ConnectionString)
             gestor.AsociarRecurso(CLng(Request.QueryString("ProyectoID")), New Guid(DropDownListRecursos.SelectedValue))
             GridViewRecursos.DataBind()
         Catch ex As Exception
-            MostrarError(ex)
+            CType(Master.FindControl("MsgBoxExcepcion"), MsgBoxException).cTextoCabecera = ex.GetType.ToString
+            CType(Master.FindControl("MsgBoxExcepcion"), MsgBoxException).cTextoExcepcion = ex.Message
+            CType(Master.FindControl("MsgBoxExcepcion").FindControl("ModalPopupExtenderPanel"), AjaxControlToolkit.ModalPopupExtender).Show()
         End Try
     End Sub
 
     Private Sub GridViewRecursos_RowCommand(sender As Object, e As GridViewCommandEventArgs) Handles GridViewRecursos.RowCommand
         Try
             If e.CommandName = "Desasociar" Then
-                Dim gestor As New GestorProyecto(sConexion)
+                Dim gestor As New GestorProyecto(System.Configuration.ConfigurationManager.ConnectionStrings("DaltaNoEntities").ConnectionString)
                 gestor.DesasociarRecurso(CLng(Request.QueryString("ProyectoID")), New Guid(CStr(e.CommandArgument)))
                 GridViewRecursos.DataBind()
             End If
         Catch ex As Exception
-            MostrarError(ex)
+            CType(Master.FindControl("MsgBoxExcepcion"), MsgBoxException).cTextoCabecera = ex.GetType.ToString
+            CType(Master.FindControl("MsgBoxExcepcion"), MsgBoxException).cTextoExcepcion = ex.Message
+            CType(Master.FindControl("MsgBoxExcepcion").FindControl("ModalPopupExtenderPanel"), AjaxControlToolkit.ModalPopupExtender).Show()
         End Try
     End Sub
 
@@ -162,14 +178,15 @@ Public Class AddProyecto
 #Region "Tipos de gasto"
 
     Private Sub CargarGastos()
-        GridViewGastos.DataSource = New GestorGasto(sConexion).ListarGastosPorProyecto(CLng(Request.QueryString("ProyectoID")))
+        Dim gestor As New GestorGasto(System.Configuration.ConfigurationManager.ConnectionStrings("DaltaNoEntities").ConnectionString)
+        GridViewGastos.DataSource = gestor.ListarGastosPorProyecto(CLng(Request.QueryString("ProyectoID")))
         GridViewGastos.DataBind()
     End Sub
 
     ''' <summary>Añade el tipo de gasto, o modifica el que se eligió con Modificar en la lista.</summary>
     Private Sub ButtonGuardarGasto_Click(sender As Object, e As EventArgs) Handles ButtonGuardarGasto.Click
         Try
-            Dim gestor As New GestorGasto(sConexion)
+            Dim gestor As New GestorGasto(System.Configuration.ConfigurationManager.ConnectionStrings("DaltaNoEntities").ConnectionString)
             Dim gasto As New Gasto(CLng(ViewState("GastoID")), CLng(Request.QueryString("ProyectoID")), TextBoxGastoNombre.Text, CInt(Val(TextBoxGastoOrden.Text)))
             If gasto.GastoID = 0 Then gestor.AñadirGasto(gasto) Else gestor.ModificarGasto(gasto)
 
@@ -178,13 +195,15 @@ Public Class AddProyecto
             TextBoxGastoOrden.Text = ""
             CargarGastos()
         Catch ex As Exception
-            MostrarError(ex)
+            CType(Master.FindControl("MsgBoxExcepcion"), MsgBoxException).cTextoCabecera = ex.GetType.ToString
+            CType(Master.FindControl("MsgBoxExcepcion"), MsgBoxException).cTextoExcepcion = ex.Message
+            CType(Master.FindControl("MsgBoxExcepcion").FindControl("ModalPopupExtenderPanel"), AjaxControlToolkit.ModalPopupExtender).Show()
         End Try
     End Sub
 
     Private Sub GridViewGastos_RowCommand(sender As Object, e As GridViewCommandEventArgs) Handles GridViewGastos.RowCommand
         Try
-            Dim gestor As New GestorGasto(sConexion)
+            Dim gestor As New GestorGasto(System.Configuration.ConfigurationManager.ConnectionStrings("DaltaNoEntities").ConnectionString)
             Dim gasto As Gasto = gestor.ObtenerGasto(CLng(e.CommandArgument))
             Select Case e.CommandName
                 Case "Modificar"
@@ -196,17 +215,12 @@ Public Class AddProyecto
                     CargarGastos()
             End Select
         Catch ex As Exception
-            MostrarError(ex)
+            CType(Master.FindControl("MsgBoxExcepcion"), MsgBoxException).cTextoCabecera = ex.GetType.ToString
+            CType(Master.FindControl("MsgBoxExcepcion"), MsgBoxException).cTextoExcepcion = ex.Message
+            CType(Master.FindControl("MsgBoxExcepcion").FindControl("ModalPopupExtenderPanel"), AjaxControlToolkit.ModalPopupExtender).Show()
         End Try
     End Sub
 
 #End Region
-
-    ''' <summary>Muestra el error en la ventana modal de la página maestra, como las demás páginas.</summary>
-    Private Sub MostrarError(ByVal ex As Exception)
-        CType(Master.FindControl("MsgBoxExcepcion"), MsgBoxException).cTextoCabecera = ex.GetType.ToString
-        CType(Master.FindControl("MsgBoxExcepcion"), MsgBoxException).cTextoExcepcion = ex.Message
-        CType(Master.FindControl("MsgBoxExcepcion").FindControl("ModalPopupExtenderPanel"), AjaxControlToolkit.ModalPopupExtender).Show()
-    End Sub
 
 End Class

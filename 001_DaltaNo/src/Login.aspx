@@ -8,12 +8,12 @@
 <body>
     <form id="form1" runat="server">
         <h1>DaltaNo</h1>
-        <asp:Login ID="LoginUsuario" runat="server" TitleText="Iniciar sesión"
-            UserNameLabelText="Usuario:" PasswordLabelText="Contraseña:"
-            RememberMeText="Recordarme la próxima vez" LoginButtonText="Entrar"
-            UserNameRequiredErrorMessage="El usuario es obligatorio."
-            PasswordRequiredErrorMessage="La contraseña es obligatoria."
-            FailureText="El usuario o la contraseña no son correctos." />
+        <asp:Login ID="LoginUsuario" runat="server" TitleText="<%$ Resources:Interfaz, LoginTitulo %>"
+            UserNameLabelText="<%$ Resources:Interfaz, LoginUser %>" PasswordLabelText="<%$ Resources:Interfaz, LoginPassword %>"
+            RememberMeText="Recordarme la próxima vez" LoginButtonText="<%$ Resources:Interfaz, LoginIniciar %>"
+            UserNameRequiredErrorMessage="<%$ Resources:Interfaz, UserRequired %>"
+            PasswordRequiredErrorMessage="<%$ Resources:Interfaz, PasswordRequired %>"
+            FailureText="<%$ Resources:Interfaz, ErrorLogin %>" />
     </form>
 </body>
 </html>

@@ -22,14 +22,12 @@ Public Class MaskedEditExtender
     Inherits ExtenderControlBase
     Public Property Mask As String
     Public Property MaskType As String
-    Public Property UserDateFormat As String
 End Class
 
 ''' <summary>Date picker: the target text box becomes a plain date text box (dd/MM/yyyy).</summary>
 Public Class CalendarExtender
     Inherits ExtenderControlBase
     Public Property Format As String
-    Public Property PopupButtonID As String
 End Class
 
 ''' <summary>Type-to-search on a list: the list is rendered unchanged.</summary>
@@ -41,14 +39,11 @@ End Class
 ''' <summary>Colour picker: the target text box takes the colour as text.</summary>
 Public Class ColorPickerExtender
     Inherits ExtenderControlBase
-    Public Property PopupButtonID As String
-    Public Property SampleControlID As String
 End Class
 
 ''' <summary>Up/down buttons on a number: the text box is rendered unchanged.</summary>
 Public Class NumericUpDownExtender
     Inherits ExtenderControlBase
-    Public Property Width As Integer
     Public Property Minimum As Double
     Public Property Maximum As Double
     Public Property [Step] As Double = 1
@@ -87,14 +82,12 @@ Public Class ConfirmButtonExtender
 End Class
 
 ''' <summary>Modal popup: the panel PopupControlID is hidden until Show (or a click on the
-''' target control) shows it; Hide and a click on OkControlID/CancelControlID hide it.</summary>
+''' target control) shows it; Hide and a click on CancelControlID hide it.</summary>
 Public Class ModalPopupExtender
     Inherits ExtenderControlBase
     Public Property PopupControlID As String
     Public Property BackgroundCssClass As String
-    Public Property OkControlID As String
     Public Property CancelControlID As String
-    Public Property DropShadow As Boolean
 
     Private Shown As Boolean
 
@@ -118,10 +111,8 @@ Public Class ModalPopupExtender
         Dim script = "document.getElementById('" & popup.ClientID & "').style.display='{0}';return false;"
         Dim target = TryCast(TargetControl(), WebControl)
         If target IsNot Nothing Then target.Attributes("onclick") = String.Format(script, "block")
-        For Each controlId In {OkControlID, CancelControlID}
-            Dim c = If(String.IsNullOrEmpty(controlId), Nothing, TryCast(NamingContainer.FindControl(controlId), WebControl))
-            If c IsNot Nothing Then c.Attributes("onclick") = String.Format(script, "none")
-        Next
+        Dim c = If(String.IsNullOrEmpty(CancelControlID), Nothing, TryCast(NamingContainer.FindControl(CancelControlID), WebControl))
+        If c IsNot Nothing Then c.Attributes("onclick") = String.Format(script, "none")
     End Sub
 End Class
 

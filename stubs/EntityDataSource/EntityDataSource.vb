@@ -17,17 +17,8 @@ Namespace System.Web.UI.WebControls
 
         Public Property ConnectionString As String
         Public Property DefaultContainerName As String
-        Public Property ContextTypeName As String
         Public Property EntitySetName As String
-        Public Property EntityTypeFilter As String
         Public Property [Select] As String
-        Public Property AutoGenerateWhereClause As Boolean
-        Public Property AutoPage As Boolean = True
-        Public Property AutoSort As Boolean = True
-        Public Property EnableFlattening As Boolean
-        Public Property EnableDelete As Boolean
-        Public Property EnableInsert As Boolean
-        Public Property EnableUpdate As Boolean
 
         ' Where and OrderBy live in view state, as the parameters do, so later postbacks keep the query.
         Public Property Where As String
@@ -88,9 +79,6 @@ Namespace System.Web.UI.WebControls
         End Sub
 
         Friend Function CreateContext() As ObjectContext
-            If Not String.IsNullOrEmpty(ContextTypeName) Then
-                Return CType(Activator.CreateInstance(System.Web.Compilation.BuildManager.GetType(ContextTypeName, True)), ObjectContext)
-            End If
             Dim contexto As New ObjectContext(ConnectionString) With {.DefaultContainerName = DefaultContainerName}
             ' Los tipos del modelo se cargan de los ensamblados que lo declaran
             For Each ensamblado In AppDomain.CurrentDomain.GetAssemblies()

@@ -21,19 +21,19 @@ Namespace System.Web.UI.WebControls
 
         Public Overrides ReadOnly Property CanPage As Boolean
             Get
-                Return _owner.AutoPage
+                Return True
             End Get
         End Property
 
         Public Overrides ReadOnly Property CanSort As Boolean
             Get
-                Return _owner.AutoSort
+                Return True
             End Get
         End Property
 
         Public Overrides ReadOnly Property CanRetrieveTotalRowCount As Boolean
             Get
-                Return _owner.AutoPage
+                Return True
             End Get
         End Property
 
@@ -48,9 +48,6 @@ Namespace System.Web.UI.WebControls
                 Dim from = " FROM [" & container & "].[" & _owner.EntitySetName & "] AS it"
                 Dim values = _owner.ParameterValues()
                 Dim condition = _owner.Where
-                If _owner.AutoGenerateWhereClause Then
-                    condition = String.Join(" AND ", values.Keys.Cast(Of String).Where(Function(k) values(k) IsNot Nothing).Select(Function(k) "it.[" & k & "] = @" & k))
-                End If
                 Dim where = If(String.IsNullOrEmpty(condition), "", " WHERE " & condition)
                 ' Only the parameters the condition names go to the query; a typed one with no value (an
                 ' empty list) goes as a typed null, which matches no row

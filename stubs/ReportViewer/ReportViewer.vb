@@ -58,9 +58,6 @@ Namespace Microsoft.Reporting.WebForms
             End Get
         End Property
 
-        Public Property ProcessingMode As String
-        Public Property ShowToolBar As Boolean = True
-
         Protected Overrides ReadOnly Property TagKey As HtmlTextWriterTag
             Get
                 Return HtmlTextWriterTag.Div
@@ -95,30 +92,34 @@ Namespace Microsoft.Reporting.WebForms
             Dim filas As IEnumerable = Nothing
             origen.GetView("").Select(DataSourceSelectArguments.Empty, Sub(datos) filas = datos)
 
-            writer.RenderBeginTag(HtmlTextWriterTag.H2)
-            writer.WriteEncodedText(If(titulo IsNot Nothing, titulo.Value, Path.GetFileNameWithoutExtension(ruta)))
-            writer.RenderEndTag()
-            writer.AddAttribute(HtmlTextWriterAttribute.Class, "informe")
-            writer.RenderBeginTag(HtmlTextWriterTag.Table)
-            writer.RenderBeginTag(HtmlTextWriterTag.Tr)
-            For Each campo In campos
-                writer.RenderBeginTag(HtmlTextWriterTag.Th)
-                writer.WriteEncodedText(campo.Nombre)
+            ' The rows are read to the end of the table; the reader and its connection close even if that fails.
+            Try
+                writer.RenderBeginTag(HtmlTextWriterTag.H2)
+                writer.WriteEncodedText(If(titulo IsNot Nothing, titulo.Value, Path.GetFileNameWithoutExtension(ruta)))
                 writer.RenderEndTag()
-            Next
-            writer.RenderEndTag()
-            For Each fila In If(filas, New Object() {})
+                writer.AddAttribute(HtmlTextWriterAttribute.Class, "informe")
+                writer.RenderBeginTag(HtmlTextWriterTag.Table)
                 writer.RenderBeginTag(HtmlTextWriterTag.Tr)
                 For Each campo In campos
-                    Dim valor = DataBinder.Eval(fila, campo.Dato)
-                    writer.RenderBeginTag(HtmlTextWriterTag.Td)
-                    writer.WriteEncodedText(If(TypeOf valor Is Date AndAlso CDate(valor).TimeOfDay = TimeSpan.Zero, CDate(valor).ToShortDateString(), Convert.ToString(valor)))
+                    writer.RenderBeginTag(HtmlTextWriterTag.Th)
+                    writer.WriteEncodedText(campo.Nombre)
                     writer.RenderEndTag()
                 Next
                 writer.RenderEndTag()
-            Next
-            writer.RenderEndTag()
-            If TypeOf filas Is IDisposable Then CType(filas, IDisposable).Dispose()
+                For Each fila In If(filas, New Object() {})
+                    writer.RenderBeginTag(HtmlTextWriterTag.Tr)
+                    For Each campo In campos
+                        Dim valor = DataBinder.Eval(fila, campo.Dato)
+                        writer.RenderBeginTag(HtmlTextWriterTag.Td)
+                        writer.WriteEncodedText(If(TypeOf valor Is Date AndAlso CDate(valor).TimeOfDay = TimeSpan.Zero, CDate(valor).ToShortDateString(), Convert.ToString(valor)))
+                        writer.RenderEndTag()
+                    Next
+                    writer.RenderEndTag()
+                Next
+                writer.RenderEndTag()
+            Finally
+                If TypeOf filas Is IDisposable Then CType(filas, IDisposable).Dispose()
+            End Try
         End Sub
     End Class
 

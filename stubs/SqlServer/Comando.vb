@@ -10,6 +10,7 @@ Public Class Comando
     Private ReadOnly Interno As New SqliteCommand()
     Private oConexion As Conexion
     Private oTransaccion As Transaccion
+    Private oProcedimiento As SqliteCommand
 
     Public Overrides Property CommandText As String
     Public Overrides Property CommandTimeout As Integer = 30
@@ -89,12 +90,16 @@ Public Class Comando
         ' Procedimiento almacenado: su definicion se guarda en sys_procedures
         Dim nombre = CommandText.Replace("[", "").Replace("]", "")
         nombre = nombre.Substring(nombre.LastIndexOf("."c) + 1)
-        Dim lectura As New SqliteCommand("SELECT definition FROM sys_procedures WHERE name = @name", oConexion.Interna)
-        lectura.Parameters.AddWithValue("@name", nombre)
-        Dim definicion = CStr(lectura.ExecuteScalar())
+        Dim definicion As String
+        Using lectura As New SqliteCommand("SELECT definition FROM sys_procedures WHERE name = @name", oConexion.Interna)
+            lectura.Parameters.AddWithValue("@name", nombre)
+            definicion = CStr(lectura.ExecuteScalar())
+        End Using
         If definicion Is Nothing Then Throw New DataException("Could not find stored procedure '" & nombre & "'.")
 
+        If oProcedimiento IsNot Nothing Then oProcedimiento.Dispose()
         Dim procedimiento As New SqliteCommand(definicion, oConexion.Interna, Interno.Transaction)
+        oProcedimiento = procedimiento
         For Each m As Match In Regex.Matches(definicion, "@(\w+)")
             Dim clave = m.Groups(1).Value
             If procedimiento.Parameters.Contains("@" & clave) Then Continue For
@@ -106,4 +111,13 @@ Public Class Comando
         Next
         Return procedimiento
     End Function
+
+    ' The SQLite statements end with the command, so that closing the connection frees the file.
+    Protected Overrides Sub Dispose(disposing As Boolean)
+        If disposing Then
+            Interno.Dispose()
+            If oProcedimiento IsNot Nothing Then oProcedimiento.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
 End Class

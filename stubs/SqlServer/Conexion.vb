@@ -1,4 +1,7 @@
-' Stand-in for SQL Server: the connection, a SQLite connection with SQL Server's foreign keys enforced.
+' Stand-in for SQL Server: the connection, a SQLite connection with SQL Server's foreign keys enforced. The
+' database runs in write-ahead-log mode, so that readers do not wait for a writer, nor a writer for readers.
+' It takes no part in ambient System.Transactions transactions (the program uses none): a thread of Mono's
+' web server can carry a stale one, whose BEGIN IMMEDIATE nobody would end.
 Imports Mono.Data.Sqlite
 
 Public Class Conexion
@@ -13,7 +16,7 @@ Public Class Conexion
         End Get
         Set(value As String)
             sCadena = value
-            Interna.ConnectionString = Environment.ExpandEnvironmentVariables(If(value, ""))
+            Interna.ConnectionString = Environment.ExpandEnvironmentVariables(If(value, "")) & ";Journal Mode=WAL;Enlist=False"
         End Set
     End Property
 
@@ -105,5 +108,11 @@ Public Class Transaccion
 
     Public Overrides Sub Rollback()
         Interna.Rollback()
+    End Sub
+
+    ' A transaction disposed before its Commit is rolled back.
+    Protected Overrides Sub Dispose(disposing As Boolean)
+        If disposing Then Interna.Dispose()
+        MyBase.Dispose(disposing)
     End Sub
 End Class

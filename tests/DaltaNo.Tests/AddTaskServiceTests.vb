@@ -1,21 +1,16 @@
-Imports System.Configuration
 Imports System.Net
 Imports System.Text
 Imports System.Xml.Linq
-Imports GarviLia.Definiciones.Clientes
-Imports GarviLia.Definiciones.Estados
-Imports GarviLia.Proyectos
-Imports GarviLia.Proyectos.Fases
 Imports TeldeTo
 
 ' The AddTask service over HTTP with SOAP, on the started site's database.
 <Collection("Sitio")>
 Public Class AddTaskServiceTests
 
-    Private ReadOnly sitio As SitioFixture
+    Private ReadOnly conexion As String
 
     Public Sub New(sitio As SitioFixture)
-        Me.sitio = sitio
+        conexion = sitio.Conexion
     End Sub
 
     Private Shared Function Llamar(FaseID As Long, Asunto As String, opcionales As String) As Boolean
@@ -35,17 +30,7 @@ Public Class AddTaskServiceTests
 
     <Fact>
     Public Sub AñadeLaTareaConFaseExistenteYFallaConFaseDesconocida()
-        Environment.SetEnvironmentVariable("DALTANO_DATA", sitio.datos)
-        Dim conexion As String = ConfigurationManager.ConnectionStrings("DaltaNoEntities").ConnectionString
-        Dim c As New Cliente With {.CIF = "B12345678", .Nombre = "Cliente del servicio"}
-        Call New GestorCliente(conexion).AñadirCliente(c)
-        Dim p As New Proyecto(0, "Proyecto del servicio", New GestorEstado(conexion).ObtenerEstado(2), c,
-                              #1/1/2026#, #12/31/2026#, 1000, Today, False)
-        Call New GestorProyecto(conexion).AñadirProyecto(p)
-        Dim gf As New GestorFase(conexion)
-        gf.AñadirFase(New Fase(0, p.ProyectoID, "Análisis", 40, 1))
-        Dim faseID As Long = gf.ListarFasesPorProyecto(p.ProyectoID).Single().FaseID
-
+        Dim faseID As Long = NuevaFase(conexion, NuevoProyecto(conexion)).FaseID
         Assert.True(Llamar(faseID, "Revisar la documentación",
                            "<Observaciones>Pedido por el cliente</Observaciones><FechaFin>2026-03-10T12:30:00</FechaFin>"))
         Assert.True(Llamar(faseID, "Sin opcionales", ""))
@@ -55,7 +40,7 @@ Public Class AddTaskServiceTests
             Dim tareas As List(Of tblTarea) = db.tblTarea.Where(Function(t) t.FaseID = faseID).OrderBy(Function(t) t.TareaID).ToList()
             Assert.Equal(2, tareas.Count)
             Dim t1 As tblTarea = tareas(0)
-            Assert.Equal(New Guid("3f2504e0-4f89-11d3-9a0c-0305e82c3301"), t1.RecursoID)
+            Assert.Equal(Admin, t1.RecursoID)
             Assert.Equal("Revisar la documentación", t1.Asunto)
             Assert.Equal("Pedido por el cliente", t1.Observaciones)
             Assert.Equal({2D, 5D, 10D}, {t1.PrioridadID, t1.EstadoID, t1.Progreso})

@@ -12,15 +12,11 @@ Public Class BaseDeDatos
     Public Sub New()
         Directory.CreateDirectory(Carpeta)
         Environment.SetEnvironmentVariable("DALTANO_DATA", Carpeta)
-        Dim raiz As String = AppDomain.CurrentDomain.BaseDirectory
-        While Not File.Exists(Path.Combine(raiz, "database", "DaltaNo.sql"))
-            raiz = Path.GetDirectoryName(raiz.TrimEnd("/"c))
-        End While
         Using c As DbConnection = DbProviderFactories.GetFactory("DaltaNo.SqlServer").CreateConnection()
             c.ConnectionString = ConfigurationManager.ConnectionStrings("DaltaNoReporting").ConnectionString
             c.Open()
             Using orden As DbCommand = c.CreateCommand()
-                orden.CommandText = File.ReadAllText(Path.Combine(raiz, "database", "DaltaNo.sql"))
+                orden.CommandText = File.ReadAllText(Path.Combine(SitioFixture.Raiz(), "database", "DaltaNo.sql"))
                 orden.ExecuteNonQuery()
             End Using
         End Using

@@ -5,15 +5,15 @@ Imports GarviLia.Definiciones.Prioridades
 Public Class DefinicionesTests
     Implements IClassFixture(Of BaseDeDatos)
 
-    Private ReadOnly bd As BaseDeDatos
+    Private ReadOnly conexion As String
 
     Public Sub New(bd As BaseDeDatos)
-        Me.bd = bd
+        conexion = bd.Conexion
     End Sub
 
     <Fact>
     Public Sub UnClienteSeAñadeModificaLeeListaYElimina()
-        Dim gestor As New GestorCliente(bd.Conexion)
+        Dim gestor As New GestorCliente(conexion)
         Dim cliente As New Cliente(0, "B35000001", "Sistemas Telde", False, "Calle León 2", "Telde", "35200", "928000000", "928000001", "info@telde.local", "Ana")
         gestor.AñadirCliente(cliente)
         cliente.Nombre = "Sistemas Telde SL"
@@ -29,8 +29,8 @@ Public Class DefinicionesTests
 
     <Fact>
     Public Sub UnClienteConProyectosNoSeElimina()
-        Dim gestor As New GestorCliente(bd.Conexion)
-        Dim cliente = NuevoProyecto(bd).Cliente
+        Dim gestor As New GestorCliente(conexion)
+        Dim cliente = NuevoProyecto(conexion).Cliente
         Dim ex = Assert.ThrowsAny(Of Exception)(Sub() gestor.EliminarCliente(cliente))
         Assert.Equal("El registro no se ha podido eliminar, revise que no existan elementos relacionados", ex.Message)
         Assert.Equal(cliente.Nombre, gestor.ObtenerCliente(cliente.ClienteID).Nombre)
@@ -38,9 +38,9 @@ Public Class DefinicionesTests
 
     <Fact>
     Public Sub UnEstadoSeAñadeModificaLeeYElimina()
-        Dim gestor As New GestorEstado(bd.Conexion)
+        Dim gestor As New GestorEstado(conexion)
         gestor.AñadirEstado(New Estado(0, "En revisión", "Tarea"))
-        Dim estado = gestor.ObtenerEstado(Consultar(bd, Function(db) db.tblEstado.Max(Function(e) e.EstadoID)))
+        Dim estado = gestor.ObtenerEstado(Consultar(conexion, Function(db) db.tblEstado.Max(Function(e) e.EstadoID)))
         estado.Nombre = "Revisada"
         gestor.ModificarEstado(estado)
         Dim leido = gestor.ObtenerEstado(estado.EstadoID)
@@ -51,9 +51,9 @@ Public Class DefinicionesTests
 
     <Fact>
     Public Sub UnaPrioridadSeAñadeModificaLeeYElimina()
-        Dim gestor As New GestorPrioridad(bd.Conexion)
+        Dim gestor As New GestorPrioridad(conexion)
         gestor.AñadirPrioridad(New Prioridad(0, "Inmediata", 2))
-        Dim prioridad = gestor.ObtenerPrioridad(Consultar(bd, Function(db) db.tblPrioridad.Max(Function(p) p.PrioridadID)))
+        Dim prioridad = gestor.ObtenerPrioridad(Consultar(conexion, Function(db) db.tblPrioridad.Max(Function(p) p.PrioridadID)))
         prioridad.Nombre = "Crítica"
         gestor.ModificarPrioridad(prioridad)
         Dim leida = gestor.ObtenerPrioridad(prioridad.PrioridadID)

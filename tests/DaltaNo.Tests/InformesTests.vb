@@ -1,14 +1,7 @@
-Imports System.Configuration
 Imports System.Net
 Imports System.Text.RegularExpressions
 Imports GarviLia.Archivos
-Imports GarviLia.Definiciones.Clientes
-Imports GarviLia.Definiciones.Estados
-Imports GarviLia.Definiciones.Prioridades
 Imports GarviLia.Horas
-Imports GarviLia.Proyectos
-Imports GarviLia.Proyectos.Fases
-Imports GarviLia.Recursos
 Imports GarviLia.Tareas
 
 ' The reports over HTTP on the started site (jobs 16 and 20): each filter page opens the viewer with its
@@ -22,46 +15,44 @@ Public Class InformesTests
     Private ReadOnly conexion As String
 
     Public Sub New(sitio As SitioFixture)
-        Environment.SetEnvironmentVariable("DALTANO_DATA", sitio.datos)
-        conexion = ConfigurationManager.ConnectionStrings("DaltaNoEntities").ConnectionString
+        conexion = sitio.Conexion
     End Sub
 
     <Fact>
     Public Sub LaListaDeTareasDelMenuDeTareasMuestraLasDelUsuarioEnElEstadoElegido()
-        Dim fase = NuevoProyecto("Alfa", #1/1/2026#, #6/30/2026#, 1).Fase
-        Dim eva = NuevoRecurso(fase.ProyectoID)
-        NuevaTarea(fase, Datos.Admin, "Pendiente", 5, #3/2/2026#)
-        NuevaTarea(fase, Datos.Admin, "En curso", 6, #3/2/2026#)
-        NuevaTarea(fase, eva.RecursoID, "De Eva en curso", 6, #3/2/2026#)
-        Dim nav As New Navegador()
-        nav.IniciarSesion("admin", "Admin.2026")
-        nav.Abrir("/Pages/Tareas/ListaTareas.aspx")
+        Dim alfa = NuevoProyecto(conexion, "Alfa " & marca, 1, #1/1/2026#, #6/30/2026#, recursoID:=Admin)
+        Dim fase = NuevaFase(conexion, alfa)
+        Dim eva = NuevoUsuario(conexion, "Eva", "Empleado", alfa.ProyectoID)
+        NuevaTarea(conexion, fase, Admin, "Pendiente", #3/2/2026#, 5)
+        NuevaTarea(conexion, fase, Admin, "En curso", #3/2/2026#, 6)
+        NuevaTarea(conexion, fase, eva.RecursoID, "De Eva en curso", #3/2/2026#, 6)
+        Dim nav = New Navegador().Entrar(ruta:="/Pages/Tareas/ListaTareas.aspx")
         Assert.Equal({"En curso"}, Informe(nav, "CheckBoxProyectosTodos", "on", "DropDownListEstado", "6").Select(Function(f) f(3)))
     End Sub
 
     <Fact>
     Public Sub CadaInformeMuestraLasFilasQueSeleccionanSusFiltros()
-        Dim alfa = NuevoProyecto("Alfa", #1/1/2026#, #6/30/2026#, 1)
-        Dim beta = NuevoProyecto("Beta", #4/1/2026#, #12/31/2026#, 2, alfa.Cliente)
-        Dim eva = NuevoRecurso(alfa.Proyecto.ProyectoID)
-        Call New GestorHora(conexion).AñadirHora(New Hora(0, #3/3/2026#, NuevaTarea(alfa.Fase, eva.RecursoID, "De Eva", 5, #3/2/2026#), eva, 3))
-        Dim hecha = NuevaTarea(alfa.Fase, Datos.Admin, "Hecha", 7, #3/2/2026#)
+        Dim alfa = NuevoProyecto(conexion, "Alfa " & marca, 1, #1/1/2026#, #6/30/2026#, recursoID:=Admin)
+        Dim beta = NuevoProyecto(conexion, "Beta " & marca, 2, #4/1/2026#, #12/31/2026#, alfa.Cliente, Admin)
+        Dim fase = NuevaFase(conexion, alfa)
+        Dim eva = NuevoUsuario(conexion, "Eva", "Empleado", alfa.ProyectoID)
+        Call New GestorHora(conexion).AñadirHora(New Hora(0, #3/3/2026#, NuevaTarea(conexion, fase, eva.RecursoID, "De Eva", #3/2/2026#), eva, 3))
+        Dim hecha = NuevaTarea(conexion, fase, Admin, "Hecha", #3/2/2026#, 7)
         hecha.Progreso = 100
         Call New GestorTarea(conexion).ModificarTarea(hecha)
-        NuevaTarea(beta.Fase, Datos.Admin, "De Beta", 5, #4/2/2026#)
+        NuevaTarea(conexion, NuevaFase(conexion, beta), Admin, "De Beta", #4/2/2026#)
         For Each p In {alfa, beta}
-            Call New GestorArchivos(conexion).AñadirArchivo(New Archivo(0, p.Proyecto.ProyectoID, 1, "Acta " & p.Proyecto.Nombre, "/acta.pdf", #3/1/2026#, False))
+            Call New GestorArchivos(conexion).AñadirArchivo(New Archivo(0, p.ProyectoID, 1, "Acta " & p.Nombre, "/acta.pdf", #3/1/2026#, False))
         Next
-        Dim nav As New Navegador()
-        nav.IniciarSesion("admin", "Admin.2026")
+        Dim nav = New Navegador().Entrar()
 
         ' Project sheet, project documents, compliance and deviations of the project chosen on its page
         Dim deAlfa = Function(pagina As String)
                          nav.Abrir("/Pages/Reporting/" & pagina)
                          nav.Evento("DropDownListClientes", "", "DropDownListClientes", alfa.Cliente.ClienteID)
-                         Return Informe(nav, "DropDownListProyectos", alfa.Proyecto.ProyectoID)
+                         Return Informe(nav, "DropDownListProyectos", alfa.ProyectoID)
                      End Function
-        Assert.Equal({("Alfa " & marca, "Cliente " & marca, "Pendiente", "01/01/2026", "1000", "2")},
+        Assert.Equal({("Alfa " & marca, alfa.Cliente.Nombre, "Pendiente", "01/01/2026", "1000", "2")},
                      deAlfa("Default.aspx").Select(Function(f) (f(0), f(1), f(2), f(4), f(7), f(9))))
         Assert.Equal({"Acta Alfa " & marca}, deAlfa("ListaDocumentosProyecto.aspx").Select(Function(f) f(3)))
         Assert.Equal({"Análisis|40|3|2|1|50"}, deAlfa("GraficoCumplimiento.aspx").Select(Function(f) String.Join("|", f.Skip(1))))
@@ -86,34 +77,6 @@ Public Class InformesTests
         Return Regex.Matches(tabla, "<tr>(.*?)</tr>", RegexOptions.Singleline).Cast(Of Match).
             Select(Function(f) Regex.Matches(f.Value, "<td>(.*?)</td>").Cast(Of Match).Select(Function(c) WebUtility.HtmlDecode(c.Groups(1).Value)).ToArray()).
             Where(Function(f) f.Any(Function(c) c.Contains(marca)) OrElse Regex.IsMatch(tabla, "<th>Proyecto</th><th>Fase") AndAlso f.Length > 0).ToArray()
-    End Function
-
-    ' A project of the administrator (of a new client unless one is given) with one phase of 40 hours.
-    Private Function NuevoProyecto(nombre As String, inicio As Date, fin As Date, estadoID As Long, Optional cliente As Cliente = Nothing) As (Cliente As Cliente, Proyecto As Proyecto, Fase As Fase)
-        If cliente Is Nothing Then
-            cliente = New Cliente(0, "B35000000", "Cliente " & marca, False)
-            Call New GestorCliente(conexion).AñadirCliente(cliente)
-        End If
-        Dim proyecto As New Proyecto(0, nombre & " " & marca, New Estado(estadoID, "", "Proyecto"), cliente, inicio, fin, 1000, Today, False)
-        Call New GestorProyecto(conexion).AñadirProyecto(proyecto)
-        Call New GestorProyecto(conexion).AsociarRecurso(proyecto.ProyectoID, Datos.Admin)
-        Dim fases As New GestorFase(conexion)
-        fases.AñadirFase(New Fase(0, proyecto.ProyectoID, "Análisis", 40, 1))
-        Return (cliente, proyecto, fases.ListarFasesPorProyecto(proyecto.ProyectoID).Single())
-    End Function
-
-    ' A resource taking part in the project, with a cost of 20 an hour.
-    Private Function NuevoRecurso(proyectoID As Long) As Recurso
-        Dim recurso As New Recurso(Guid.NewGuid(), "11111111H", "Eva", "Prueba " & marca, "", "eva" & marca & "@daltano.local", 20, "CC3333", False)
-        Call New GestorRecurso(conexion).AñadirRecurso(recurso)
-        Call New GestorProyecto(conexion).AsociarRecurso(proyectoID, recurso.RecursoID)
-        Return recurso
-    End Function
-
-    Private Function NuevaTarea(fase As Fase, recursoID As Guid, asunto As String, estadoID As Long, inicio As Date) As Tarea
-        Dim tarea As New Tarea(0, fase, New Recurso With {.RecursoID = recursoID}, asunto, New Prioridad(2, "", 0), New Estado(estadoID, "", "Tarea"), 0, inicio, inicio.AddDays(7), False, "", Nothing)
-        Call New GestorTarea(conexion).AñadirTarea(tarea)
-        Return tarea
     End Function
 
 End Class

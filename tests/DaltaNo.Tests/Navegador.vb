@@ -4,7 +4,8 @@ Imports System.Text.RegularExpressions
 
 ' A small browser for the WebForms pages: keeps the cookies, and posts the last page's form back as a browser
 ' would (hidden fields, inputs, selected options, text areas) with the given values. A field, button or event
-' target may be named by its whole name or by its last part (the control's ID).
+' target may be named by its whole name or by its last part (the control's ID). It also signs in, and reads
+' the rows of the pages' grids.
 Public Class Navegador
 
     Private ReadOnly cookies As New CookieContainer()
@@ -36,9 +37,39 @@ Public Class Navegador
         Return Pulsar(boton, campos)
     End Function
 
-    Public Function IniciarSesion(usuario As String, clave As String) As String
+    ' Signs in as usuario (the administrator unless told) and, if given, opens the page ruta.
+    Public Function Entrar(Optional usuario As String = "admin", Optional clave As String = "Admin.2026", Optional ruta As String = Nothing) As Navegador
         Abrir("/Login.aspx")
-        Return Pulsar("LoginButton", "UserName", usuario, "Password", clave)
+        Pulsar("LoginButton", "UserName", usuario, "Password", clave)
+        If ruta IsNot Nothing Then Abrir(ruta)
+        Return Me
+    End Function
+
+    ' The data rows (those opening with a plain <td>) of the grid ctl00_MainContent_grid, as HTML.
+    Public Function Filas(grid As String) As String()
+        Dim tabla = Regex.Match(Html, "<table[^>]*id=""ctl00_MainContent_" & grid & """.*?</table>", RegexOptions.Singleline).Value
+        Return Regex.Matches(tabla, "<tr\b[^>]*>\s*<td>.*?</tr>", RegexOptions.Singleline).Cast(Of Match).Select(Function(m) m.Value).ToArray()
+    End Function
+
+    ' The texts of the cells, without tags, of each data row of the grid.
+    Public Function Celdas(grid As String) As String()()
+        Return Filas(grid).Select(Function(f) Regex.Matches(f, "<td[^>]*>(.*?)</td>", RegexOptions.Singleline).Cast(Of Match).
+            Select(Function(c) WebUtility.HtmlDecode(Regex.Replace(c.Groups(1).Value, "<[^>]+>", "")).Trim()).ToArray()).ToArray()
+    End Function
+
+    ' The only data row of the grid with a cell <td>texto</td>.
+    Public Function Fila(grid As String, texto As String) As String
+        Return Filas(grid).Single(Function(f) WebUtility.HtmlDecode(f).Contains("<td>" & texto & "</td>"))
+    End Function
+
+    ' Clicks the command boton of the grid's row that shows texto.
+    Public Sub Comando(grid As String, texto As String, boton As String)
+        Evento(Regex.Match(Fila(grid, texto), "__doPostBack\(&#39;([^&]+\$" & boton & ")&#39;").Groups(1).Value, "")
+    End Sub
+
+    ' The texts of the page's cells <td>patron...</td>, top to bottom.
+    Public Function Columna(patron As String) As String()
+        Return Regex.Matches(Html, "<td>(" & patron & "[^<]*)</td>").Cast(Of Match).Select(Function(m) m.Groups(1).Value).ToArray()
     End Function
 
     Private Function Enviar(campos() As String, ParamArray extra() As String) As String

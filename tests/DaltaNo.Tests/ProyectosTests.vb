@@ -7,16 +7,16 @@ Imports GarviLia.Proyectos.Gastos
 Public Class ProyectosTests
     Implements IClassFixture(Of BaseDeDatos)
 
-    Private ReadOnly bd As BaseDeDatos
+    Private ReadOnly conexion As String
 
     Public Sub New(bd As BaseDeDatos)
-        Me.bd = bd
+        conexion = bd.Conexion
     End Sub
 
     <Fact>
     Public Sub UnProyectoSeAñadeModificaLeeYElimina()
-        Dim gestor As New GestorProyecto(bd.Conexion)
-        Dim proyecto = NuevoProyecto(bd)
+        Dim gestor As New GestorProyecto(conexion)
+        Dim proyecto = NuevoProyecto(conexion)
         proyecto.Nombre = "Intranet"
         proyecto.Estado = New Estado(2, "En curso", "Proyecto")
         proyecto.FechaCerrado = #3/1/2026#
@@ -30,9 +30,9 @@ Public Class ProyectosTests
 
     <Fact>
     Public Sub UnRecursoSeAsociaUnaSolaVezYSeDesasocia()
-        Dim gestor As New GestorProyecto(bd.Conexion)
-        Dim id = NuevoProyecto(bd).ProyectoID
-        Dim asociados = Function() Consultar(bd, Function(db) db.vProyectoRecursos.Count(Function(v) v.ProyectoID = id))
+        Dim gestor As New GestorProyecto(conexion)
+        Dim id = NuevoProyecto(conexion).ProyectoID
+        Dim asociados = Function() Consultar(conexion, Function(db) db.vProyectoRecursos.Count(Function(v) v.ProyectoID = id))
         gestor.AsociarRecurso(id, Admin)
         Assert.Equal(1, asociados())
         Dim ex = Assert.ThrowsAny(Of Exception)(Sub() gestor.AsociarRecurso(id, Admin))
@@ -43,9 +43,9 @@ Public Class ProyectosTests
 
     <Fact>
     Public Sub LasFasesSeAñadenListanPorProyectoModificanYEliminan()
-        Dim gestor As New GestorFase(bd.Conexion)
-        Dim id = NuevoProyecto(bd).ProyectoID
-        NuevaFase(bd, NuevoProyecto(bd))
+        Dim gestor As New GestorFase(conexion)
+        Dim id = NuevoProyecto(conexion).ProyectoID
+        NuevaFase(conexion, NuevoProyecto(conexion))
         gestor.AñadirFase(New Fase(0, id, "Pruebas", 10, 2))
         gestor.AñadirFase(New Fase(0, id, "Diseño", 20, 1))
         Dim fases = gestor.ListarFasesPorProyecto(id)
@@ -61,9 +61,9 @@ Public Class ProyectosTests
 
     <Fact>
     Public Sub LosTiposDeGastoSeAñadenListanPorProyectoModificanYEliminan()
-        Dim gestor As New GestorGasto(bd.Conexion)
-        Dim id = NuevoProyecto(bd).ProyectoID
-        gestor.AñadirGasto(New Gasto(0, NuevoProyecto(bd).ProyectoID, "Material", 1))
+        Dim gestor As New GestorGasto(conexion)
+        Dim id = NuevoProyecto(conexion).ProyectoID
+        gestor.AñadirGasto(New Gasto(0, NuevoProyecto(conexion).ProyectoID, "Material", 1))
         gestor.AñadirGasto(New Gasto(0, id, "Viajes", 2))
         gestor.AñadirGasto(New Gasto(0, id, "Dietas", 1))
         Dim tipos = gestor.ListarGastosPorProyecto(id)
@@ -78,8 +78,8 @@ Public Class ProyectosTests
 
     <Fact>
     Public Sub UnArchivoSeAñadeModificaLeeYEliminaYSuSubcategoriaDaLaCategoria()
-        Dim gestor As New GestorArchivos(bd.Conexion)
-        Dim archivo As New Archivo(0, NuevoProyecto(bd).ProyectoID, 4, "Acta.pdf", "/archivos/acta.pdf", #2/1/2026#, False, "Primera reunión")
+        Dim gestor As New GestorArchivos(conexion)
+        Dim archivo As New Archivo(0, NuevoProyecto(conexion).ProyectoID, 4, "Acta.pdf", "/archivos/acta.pdf", #2/1/2026#, False, "Primera reunión")
         gestor.AñadirArchivo(archivo)
         archivo.Nombre = "Acta 1.pdf"
         archivo.SubCategoriaID = 2

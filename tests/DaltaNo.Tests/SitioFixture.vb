@@ -1,3 +1,4 @@
+Imports System.Configuration
 Imports System.IO
 
 ' Starts the site as start.sh does, on its own port and a fresh database, and stops it at the end.
@@ -11,12 +12,25 @@ Public Class SitioFixture
         Ejecutar("--background")
     End Sub
 
-    Private Sub Ejecutar(argumento As String)
-        Dim raiz As String = AppDomain.CurrentDomain.BaseDirectory
-        While Not File.Exists(Path.Combine(raiz, "start.sh"))
-            raiz = Path.GetDirectoryName(raiz.TrimEnd("/"c))
+    ' The checkout's root, the first folder above the test binaries that holds start.sh.
+    Public Shared Function Raiz() As String
+        Dim carpeta As String = AppDomain.CurrentDomain.BaseDirectory
+        While Not File.Exists(Path.Combine(carpeta, "start.sh"))
+            carpeta = Path.GetDirectoryName(carpeta.TrimEnd("/"c))
         End While
-        Dim inicio As New ProcessStartInfo("bash", """" & Path.Combine(raiz, "start.sh") & """ " & argumento) With {.UseShellExecute = False}
+        Return carpeta
+    End Function
+
+    ' The connection string of the site's database, for GarviLia in the test process (sets DALTANO_DATA).
+    Public ReadOnly Property Conexion As String
+        Get
+            Environment.SetEnvironmentVariable("DALTANO_DATA", datos)
+            Return ConfigurationManager.ConnectionStrings("DaltaNoEntities").ConnectionString
+        End Get
+    End Property
+
+    Private Sub Ejecutar(argumento As String)
+        Dim inicio As New ProcessStartInfo("bash", """" & Path.Combine(Raiz(), "start.sh") & """ " & argumento) With {.UseShellExecute = False}
         inicio.EnvironmentVariables("DALTANO_PORT") = "8099"
         inicio.EnvironmentVariables("DALTANO_DATA") = datos
         Using proceso As Process = Process.Start(inicio)

@@ -80,6 +80,7 @@ Namespace Recursos
                     ' every mapped column as an UPDATE, not only the ones the context saw change.
                     dbContext.tblRecurso.Detach(entity)
 
+                    entity.DNI = recurso.DNI
                     entity.Nombre = recurso.Nombre
                     entity.PrimerApellido = recurso.PrimerApellido
                     entity.SegundoApellido = recurso.SegundoApelldio

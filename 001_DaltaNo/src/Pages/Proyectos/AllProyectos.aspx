@@ -10,8 +10,8 @@
 <asp:Content ID="ContentMain" ContentPlaceHolderID="MainContent" runat="server">
     <asp:UpdatePanel ID="UpdatePanelProyectos" runat="server">
         <ContentTemplate>
-            <asp:ImageButton ID="ButtonNewProyecto" runat="server" CausesValidation="false" PostBackUrl="~/Pages/Proyectos/AddProyecto.aspx" AlternateText="<%$ Resources:Interfaz, MapAddProyecto %>" />
-            <asp:ImageButton ID="ButtonSearch" runat="server" CausesValidation="false" AlternateText="<%$ Resources:Interfaz, BotonBuscar %>" />
+            <asp:ImageButton ID="ButtonNewProyecto" runat="server" CausesValidation="false" ImageUrl="~/Images/nuevo.svg" PostBackUrl="~/Pages/Proyectos/AddProyecto.aspx" AlternateText="<%$ Resources:Interfaz, MapAddProyecto %>" />
+            <asp:ImageButton ID="ButtonSearch" runat="server" CausesValidation="false" ImageUrl="~/Images/buscar.svg" AlternateText="<%$ Resources:Interfaz, BotonBuscar %>" />
             <asp:GridView ID="GridViewProyectos" runat="server" DataSourceID="EntityDataSourceProyectos" DataKeyNames="ProyectoID"
                 AutoGenerateColumns="false" AllowPaging="true" AllowSorting="true" PageSize="10" EmptyDataText="<%$ Resources:Interfaz, EmptyDataText %>">
                 <Columns>
