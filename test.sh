@@ -4,4 +4,4 @@ set -e
 cd "$(dirname "$0")"
 export MONO_IOMAP=all
 flock /tmp/daltano-build.lock dotnet build DaltaNo.slnx -nologo -v q -clp:ErrorsOnly
-mono ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe tests/DaltaNo.Tests/bin/DaltaNo.Tests.dll -parallel none
+mono tests/DaltaNo.Tests/bin/xunit.console.exe tests/DaltaNo.Tests/bin/DaltaNo.Tests.dll -parallel none -noappdomain
