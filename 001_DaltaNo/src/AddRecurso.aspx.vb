@@ -81,21 +81,26 @@ Partial Public Class AddRecurso
                                                        TextBoxEmail.Text, Nothing, Nothing, Activo, MemeberShipStatus)
 
 
-            ' The login and its role are created before the resource is stored. If AñadirRecurso
-            ' fails, the account and role stay in place.
+            ' The login and its role are created before the resource is stored. If the resource
+            ' can't be stored, the account and its role are deleted again.
             If Not IsNothing(MemeberShipRecurso) Then
-                'Asignamos el rol sobre el usuario
-                Roles.AddUserToRole(MemeberShipRecurso.UserName, DropDownListPerfiles.SelectedValue)
+                Try
+                    'Asignamos el rol sobre el usuario
+                    Roles.AddUserToRole(MemeberShipRecurso.UserName, DropDownListPerfiles.SelectedValue)
 
-                'creamos la clase recurso y asignamos los valores oportunos
-                Recurso = New Recurso(MemeberShipRecurso.ProviderUserKey, TextBoxDNI.Text, _
-                                      TextBoxNombre.Text, TextBoxApellido1.Text, TextBoxTelefono.Text, _
-                                      TextBoxEmail.Text, TextBoxCosteHora.Text, TextBoxColorID.Text, _
-                                      CheckBoxBaja.Checked, TextBoxApellido2.Text, TextBoxDireccion.Text, _
-                                      TextBoxPoblacion.Text, TextBoxCP.Text)
+                    'creamos la clase recurso y asignamos los valores oportunos
+                    Recurso = New Recurso(MemeberShipRecurso.ProviderUserKey, TextBoxDNI.Text, _
+                                          TextBoxNombre.Text, TextBoxApellido1.Text, TextBoxTelefono.Text, _
+                                          TextBoxEmail.Text, TextBoxCosteHora.Text, TextBoxColorID.Text, _
+                                          CheckBoxBaja.Checked, TextBoxApellido2.Text, TextBoxDireccion.Text, _
+                                          TextBoxPoblacion.Text, TextBoxCP.Text)
 
-                'Creamos el Recurso y se almacenam
-                RecursosManager.AñadirRecurso(Recurso)
+                    'Creamos el Recurso y se almacenam
+                    RecursosManager.AñadirRecurso(Recurso)
+                Catch
+                    Membership.DeleteUser(MemeberShipRecurso.UserName, True)
+                    Throw
+                End Try
                 Response.Redirect("~/Pages/Recursos/Default.aspx?new=" + MemeberShipRecurso.ProviderUserKey.ToString)
             Else
                 ' This turns the creation status into an exception, so the catch block shows the
@@ -154,6 +159,7 @@ Partial Public Class AddRecurso
             ' An unapproved membership user cannot log in, so marking the resource inactive also
             ' blocks its login.
             MemeberShipRecurso.IsApproved = Activo
+            MemeberShipRecurso.Email = TextBoxEmail.Text
             Membership.UpdateUser(MemeberShipRecurso)
 
             

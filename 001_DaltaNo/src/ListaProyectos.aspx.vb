@@ -52,7 +52,7 @@ Public Class ListaProyectos
 
             ' The ScriptManager overload lets the pop-up open after an asynchronous postback too.
             ' Example: List=ListaProyectos&ProyectoID=7&EstadoID=2.
-            ScriptManager.RegisterStartupScript(sender, sender.GetType(), "Visor", "window.open('Visor/Visor.aspx?List=ListaProyectos&" & url & "',null,'width=800px,height=500px,center=yes,resizable=no,status=false');", True)
+            ScriptManager.RegisterStartupScript(sender, sender.GetType(), "Visor", "window.open('Visor/Visor.aspx?List=ListaProyectos&" & System.Web.HttpUtility.JavaScriptStringEncode(url) & "',null,'width=800px,height=500px,center=yes,resizable=no,status=false');", True)
 
         Catch ex As Exception
             DirectCast(Master.FindControl("MsgBoxExcepcion"), MsgBoxException).cTextoCabecera = ex.GetType().ToString

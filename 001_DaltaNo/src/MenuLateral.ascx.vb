@@ -129,7 +129,7 @@ Public Class MenuLateral
                 ModalPopupExtenderPerfilPanel.Show()
             End If
         Catch ex As Exception
-            ScriptManager.RegisterStartupScript(sender, sender.GetType(), "Error", "alert('" & ex.Message & "')", True)
+            ScriptManager.RegisterStartupScript(sender, sender.GetType(), "Error", "alert('" & System.Web.HttpUtility.JavaScriptStringEncode(ex.Message) & "')", True)
             ModalPopupExtenderPerfilPanel.Show()
         End Try
 

@@ -15,16 +15,16 @@ Public Class Visor
         Try
             Session("RecursoID") = CType(Session("CurrentUser"), GarviLia.Recursos.Recurso).RecursoID
         Catch ex As Exception
-            CType(Master.FindControl("MsgBoxExcepcion"), MsgBoxException).cTextoCabecera = ex.GetType.ToString
-            CType(Master.FindControl("MsgBoxExcepcion"), MsgBoxException).cTextoExcepcion = ex.Message
-            CType(Master.FindControl("MsgBoxExcepcion").FindControl("ModalPopupExtenderPanel"), AjaxControlToolkit.ModalPopupExtender).Show()
+            CType(FindControl("MsgBoxExcepcion"), MsgBoxException).cTextoCabecera = ex.GetType.ToString
+            CType(FindControl("MsgBoxExcepcion"), MsgBoxException).cTextoExcepcion = ex.Message
+            CType(FindControl("MsgBoxExcepcion").FindControl("ModalPopupExtenderPanel"), AjaxControlToolkit.ModalPopupExtender).Show()
         End Try
 
     End Sub
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
 
-        If Not Page.IsPostBack Then
+        If Not Page.IsPostBack AndAlso Not IsNothing(Session("RecursoID")) Then
 
             Select Case Request.QueryString("List")
                 Case "FichaProyecto"
@@ -79,7 +79,7 @@ Public Class Visor
                         oDataSource.SelectParameters.Add("FechaFinDesde", TypeCode.DateTime, Request.QueryString("FechaFinDesde"))
                     End If
                     If Not IsNothing(Request.QueryString("FechaFinHasta")) Then
-                        oDataSource.SelectParameters.Add("FecheFinHasta", TypeCode.DateTime, Request.QueryString("FechaFinHasta"))
+                        oDataSource.SelectParameters.Add("FechaFinHasta", TypeCode.DateTime, Request.QueryString("FechaFinHasta"))
                     End If
                     If Not IsNothing(Request.QueryString("FechaCerradoDesde")) Then
                         oDataSource.SelectParameters.Add("FechaCerradoDesde", TypeCode.DateTime, Request.QueryString("FechaCerradoDesde"))
@@ -114,7 +114,7 @@ Public Class Visor
                         oDataSource.SelectParameters.Add("FechaFinDesde", TypeCode.DateTime, Request.QueryString("FechaFinDesde"))
                     End If
                     If Not IsNothing(Request.QueryString("FechaFinHasta")) Then
-                        oDataSource.SelectParameters.Add("FecheFinHasta", TypeCode.DateTime, Request.QueryString("FechaFinHasta"))
+                        oDataSource.SelectParameters.Add("FechaFinHasta", TypeCode.DateTime, Request.QueryString("FechaFinHasta"))
                     End If
                     If Not IsNothing(Request.QueryString("FechaCerradoDesde")) Then
                         oDataSource.SelectParameters.Add("FechaCerradoDesde", TypeCode.DateTime, Request.QueryString("FechaCerradoDesde"))

@@ -60,6 +60,11 @@ Public Module Datos
         Return tarea
     End Function
 
+    ' Varias personas a la vez: accion(i) para i de 0 a 39, en cuatro hilos.
+    Public Sub ALaVez(accion As Action(Of Integer))
+        Parallel.For(0, 40, New ParallelOptions With {.MaxDegreeOfParallelism = 4}, accion)
+    End Sub
+
     Public Function Consultar(Of T)(conexion As String, consulta As Func(Of TeldeTo.DaltaNoEntities, T)) As T
         Using db As New TeldeTo.DaltaNoEntities(conexion)
             Return consulta(db)

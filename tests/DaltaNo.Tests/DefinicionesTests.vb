@@ -25,6 +25,12 @@ Public Class DefinicionesTests
         Assert.Contains(gestor.ListarClientes(), Function(c) c.ClienteID = cliente.ClienteID AndAlso c.Nombre = "Sistemas Telde SL" AndAlso c.PersonaContacto = "Eva")
         gestor.EliminarCliente(leido)
         Assert.DoesNotContain(gestor.ListarClientes(), Function(c) c.ClienteID = cliente.ClienteID)
+        ' Dados de alta a la vez, cada cliente recibe su propio ID
+        ALaVez(Sub(i)
+                   Dim otro As New Cliente(0, "B35000002", "A la vez " & i, False)
+                   gestor.AñadirCliente(otro)
+                   Assert.Equal("A la vez " & i, gestor.ObtenerCliente(otro.ClienteID).Nombre)
+               End Sub)
     End Sub
 
     <Fact>

@@ -83,6 +83,10 @@ Public Class HorasGastosArchivosPaginasTests
         Assert.Equal({"Gestión|Actas|Acta"}, nav.Celdas("GridViewArchivos").Select(Function(f) String.Join("|", f.Take(3))))
         Assert.False(File.Exists(carpeta & "Documentación/Diseño/" & marca & ".txt"))
         Assert.Equal(texto, File.ReadAllText(carpeta & "Gestión/Actas/" & marca & ".txt"))
+        ' A new version under the same name replaces the file's content
+        nav.Comando("GridViewArchivos", "Acta", "LinkButtonModificar")
+        nav.Subir("ButtonModificar", "AsyncFileUploadArchivo", marca & ".txt", "Versión 2")
+        Assert.Equal("Versión 2", File.ReadAllText(carpeta & "Gestión/Actas/" & marca & ".txt"))
 
         nav.Comando("GridViewArchivos", "Acta", "LinkButtonDesactivar")
         Assert.Contains("checked=""checked""", nav.Fila("GridViewArchivos", "Acta"))

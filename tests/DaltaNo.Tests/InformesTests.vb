@@ -63,8 +63,22 @@ Public Class InformesTests
         Assert.Equal({"Beta " & marca}, Informe(nav, "CheckBoxTodos", "on", "TextBoxFechaInicioDesde", "01/03/2026").Select(Function(f) f(1)))
         nav.Abrir("/Pages/Reporting/ListaProyectos.aspx")
         Assert.Equal({"Alfa " & marca}, Informe(nav, "CheckBoxTodos", "on", "TextBoxFechaFinHasta", "30/06/2026").Select(Function(f) f(1)))
+        ' A date typed with a stray quote stays inside the viewer's address
+        nav.Abrir("/Pages/Reporting/ListaProyectos.aspx")
+        nav.Pulsar("ButtonFiltrar", "CheckBoxTodos", "on", "TextBoxFechaInicioDesde", "01/03/2026'")
+        Assert.Contains("FechaInicioDesde=01/03/2026'&", Regex.Unescape(Regex.Match(nav.Html, "window\.open\('([^']+)',null").Groups(1).Value))
         nav.Abrir("/Pages/Reporting/ListaTareas.aspx")
         Assert.Equal({"De Eva"}, Informe(nav, "CheckBoxProyectosTodos", "on", "DropDownListRecursos", eva.RecursoID.ToString()).Select(Function(f) f(3)))
+    End Sub
+
+    ' A viewer's address opened before signing in: after the sign-in page it shows the missing user in its dialog
+    <Fact>
+    Public Sub ElVisorAbiertoDesdeLaPaginaDeEntradaMuestraElErrorEnSuDialogo()
+        Dim nav As New Navegador()
+        nav.Abrir("/Pages/Reporting/Visor/Visor.aspx?List=ListaProyectos")
+        nav.Pulsar("LoginButton", "UserName", "admin", "Password", "Admin.2026")
+        Assert.Equal(("/Pages/Reporting/Visor/Visor.aspx", HttpStatusCode.OK), (nav.Url.AbsolutePath, nav.Estado))
+        Assert.Contains("System.NullReferenceException", nav.Html)
     End Sub
 
     ' Clicks Filtrar with the given fields, opens the viewer the page asks for and returns the rows of its

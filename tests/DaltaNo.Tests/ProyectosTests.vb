@@ -26,6 +26,8 @@ Public Class ProyectosTests
         Assert.Equal(New Date?(#3/1/2026#), leido.FechaCerrado)
         gestor.EliminarProyecto(leido)
         Assert.ThrowsAny(Of Exception)(Function() gestor.ObtenerProyecto(proyecto.ProyectoID))
+        ' Dados de alta a la vez, cada proyecto recibe su propio ID
+        ALaVez(Sub(i) Assert.Equal("A la vez " & i, gestor.ObtenerProyecto(NuevoProyecto(conexion, "A la vez " & i, cliente:=proyecto.Cliente).ProyectoID).Nombre))
     End Sub
 
     <Fact>
@@ -90,6 +92,11 @@ Public Class ProyectosTests
         Assert.Equal({1L, 2L}, {gestor.CategoriaID(leido.SubCategoriaID), gestor.CategoriaID(4)})
         gestor.EliminarArchivo(leido)
         Assert.ThrowsAny(Of Exception)(Function() gestor.ObtenerArchivo(archivo.ArchivoID))
+        ALaVez(Sub(i)
+                   Dim otro As New Archivo(0, archivo.ProyectoID, 4, "A la vez " & i, "/archivos/" & i, #2/1/2026#, False)
+                   gestor.AñadirArchivo(otro)
+                   Assert.Equal("A la vez " & i, gestor.ObtenerArchivo(otro.ArchivoID).Nombre)
+               End Sub)
     End Sub
 
 End Class

@@ -41,9 +41,14 @@ Public Class RecursosClientesPaginasTests
     Public Sub UnRecursoSeAñadeConSuCuentaYPerfilSeModificaYDesactivadoYaNoEntra()
         Dim usuario = "u" & marca
         Dim nav = New Navegador().Entrar(ruta:="/Pages/Recursos/AddRecurso.aspx")
-        nav.Pulsar("ButtonGuardar", "TextBoxDNI", "D" & marca, "TextBoxNombre", "Ana", "TextBoxApellido1", "Abad" & marca, "TextBoxEmail", usuario & "@daltano.local",
-                   "TextBoxCosteHora", "25", "TextBoxColorID", "00AA00", "TextBoxUserName", usuario, "DropDownListPerfiles", "Empleado",
-                   "TextBoxPassword", "Clave.2026", "TextBoxConfirmPassword", "Clave.2026")
+        Dim campos = {"TextBoxDNI", "D" & marca, "TextBoxNombre", "Ana", "TextBoxApellido1", "Abad" & marca, "TextBoxEmail", usuario & "@daltano.local",
+                      "TextBoxCosteHora", "25 euros", "TextBoxColorID", "00AA00", "TextBoxUserName", usuario, "DropDownListPerfiles", "Empleado",
+                      "TextBoxPassword", "Clave.2026", "TextBoxConfirmPassword", "Clave.2026"}
+        ' A resource that can't be stored leaves no account behind, so it is saved once mended
+        nav.Pulsar("ButtonGuardar", campos)
+        Assert.Contains("System.InvalidCastException", nav.Html)
+        campos(9) = "25"
+        nav.Pulsar("ButtonGuardar", campos)
         Dim id = nav.Url.Query.Substring("?new=".Length)
         Assert.Equal(Recursos & "?new=" & New Guid(id).ToString(), nav.Url.PathAndQuery)
         Assert.Matches("<tr style=""background-color:Green;"">\s*<td>D" & marca & "</td><td>Ana</td>", nav.Html)
@@ -51,9 +56,10 @@ Public Class RecursosClientesPaginasTests
         Assert.Matches("<span id=""ctl00_labelNombre""[^>]*>Ana Abad" & marca & "\s*</span>\s*<span id=""ctl00_labelPerfil""[^>]*>Empleado<", propio.Html)
         nav.Comando("GridViewRecursos", "D" & marca, "LinkButtonModificar")
         Assert.Equal("/Pages/Recursos/AddRecurso.aspx?RecursoID=" & id, nav.Url.PathAndQuery)
-        nav.Pulsar("ButtonModificar", "TextBoxNombre", "Eva", "DropDownListPerfiles", "Jefe de proyecto")
+        nav.Pulsar("ButtonModificar", "TextBoxNombre", "Eva", "DropDownListPerfiles", "Jefe de proyecto", "TextBoxEmail", "eva" & marca & "@daltano.local")
         Assert.Equal(Recursos & "?upd=" & id, nav.Url.PathAndQuery)
         Assert.Matches("<tr style=""background-color:Orange;"">\s*<td>D" & marca & "</td><td>Eva</td>", nav.Html)
+        Assert.Equal("eva" & marca & "@daltano.local", Consultar(conexion, Function(db) db.ExecuteStoreQuery(Of String)("SELECT Email FROM aspnet_Users WHERE UserName = {0}", usuario).Single()))
         propio.Entrar(usuario, "Clave.2026")
         Assert.Matches("<span id=""ctl00_labelNombre""[^>]*>Eva Abad" & marca & "\s*</span>\s*<span id=""ctl00_labelPerfil""[^>]*>Jefe de proyecto<", propio.Html)
         nav.Comando("GridViewRecursos", "D" & marca, "LinkButtonDesactivar")

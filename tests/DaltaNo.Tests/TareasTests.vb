@@ -33,6 +33,8 @@ Public Class TareasTests
         Assert.Equal(New Date?(#3/5/2026#), leida.FechaFin)
         gestor.EliminarTarea(leida)
         Assert.ThrowsAny(Of Exception)(Function() gestor.ObtenerTarea(tarea.TareaID))
+        ' Dadas de alta a la vez, cada tarea recibe su propio ID
+        ALaVez(Sub(i) Assert.Equal("A la vez " & i, gestor.ObtenerTarea(NuevaTarea(conexion, leida.Fase, Admin, "A la vez " & i, #3/2/2026#).TareaID).Asunto))
     End Sub
 
     <Fact>

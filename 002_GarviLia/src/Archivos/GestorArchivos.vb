@@ -38,10 +38,8 @@ Public Class GestorArchivos
 
                 BBDDContex.SaveChanges()
 
-                ' After the save, the row with the highest ArchivoID in the whole table is read
-                ' back. If rows 1 to 41 exist and the new one is 42, archivo.ArchivoID becomes 42.
-                Dim ultimoarchivo As TeldeTo.tblArchivo = (From a In BBDDContex.tblArchivo Order By a.ArchivoID Descending).First()
-                archivo.ArchivoID = Convert.ToInt64(ultimoarchivo.ArchivoID)
+                ' After the save, the entity holds the ArchivoID the database gave the new row.
+                archivo.ArchivoID = Convert.ToInt64(tblArchivo.ArchivoID)
 
             Catch ex As Exception
                 ' Only the message is carried into the new exception, prefixed with the class and

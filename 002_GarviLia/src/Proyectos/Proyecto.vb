@@ -72,12 +72,9 @@ Public Class GestorProyecto
                 dbContext.tblProyecto.AddObject(tblProyecto)
                 dbContext.SaveChanges()
 
-                ' Reads back the row with the highest ProyectoID and takes its id as the one just
-                ' generated. The caller sees it through the ProyectoID property of the object
-                ' passed in.
-                Dim PryAddBBDD As TeldeTo.tblProyecto = dbContext.tblProyecto.OrderByDescending(Function(p) p.ProyectoID).First
-
-                proyecto.ProyectoID = Convert.ToInt64(PryAddBBDD.ProyectoID)
+                ' The saved entity holds the ProyectoID the database generated. The caller sees it
+                ' through the ProyectoID property of the object passed in.
+                proyecto.ProyectoID = Convert.ToInt64(tblProyecto.ProyectoID)
 
             Catch ex As Exception
                 ' Only ex.Message is carried over; the original exception and its stack trace are

@@ -21,7 +21,7 @@ Namespace Recursos
         Private sCodigoPostal As String
         Private sTelefono As String
         Private sEmail As String
-        Private dbCosteHora As String
+        Private dbCosteHora As Double
         Private sColorID As String
         Private bBaja As Boolean
 

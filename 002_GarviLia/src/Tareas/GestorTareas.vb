@@ -52,9 +52,7 @@ Namespace Tareas
                     newTarea.IsBaja = tarea.IsBaja
                     Db.tblTarea.AddObject(newTarea)
                     Db.SaveChanges()
-                    Dim cTareaAux As tblTarea = (From t As tblTarea In Db.tblTarea
-                                                Order By t.TareaID Descending).First
-                    tarea.TareaID = cTareaAux.TareaID
+                    tarea.TareaID = newTarea.TareaID
                 Catch ex As Exception
                     Throw New Exception("GestorTarea/AñadirTarea/Exception: " & ex.Message)
                 End Try

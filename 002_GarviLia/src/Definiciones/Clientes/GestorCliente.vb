@@ -67,10 +67,8 @@ Public Class GestorCliente
                 Entity.IsBaja = cliente.IsBaja
                 dbContext.tblCliente.AddObject(Entity)
                 dbContext.SaveChanges()
-                ' Takes the row with the highest ClienteID as the one just saved. This holds only
-                ' while no other insert commits between SaveChanges and this query.
-                Dim Cliente_ As tblCliente = (From c In dbContext.tblCliente Order By c.ClienteID Descending).First
-                cliente.ClienteID = CLng(Cliente_.ClienteID)
+                ' The saved entity holds the ClienteID the database gave the new row.
+                cliente.ClienteID = CLng(Entity.ClienteID)
 
             Catch ex As Exception
                 ' Only the message is kept; the original exception is not attached as

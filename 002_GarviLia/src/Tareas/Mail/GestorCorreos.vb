@@ -15,23 +15,26 @@ Namespace Tareas.Mail
             Dim smtp = CType(System.Configuration.ConfigurationManager.GetSection("system.net/mailSettings/smtp"), System.Net.Configuration.SmtpSection)
             If smtp IsNot Nothing AndAlso smtp.DeliveryMethod = SmtpDeliveryMethod.SpecifiedPickupDirectory Then client.DeliveryMethod = smtp.DeliveryMethod : client.PickupDirectoryLocation = smtp.SpecifiedPickupDirectory.PickupDirectoryLocation
             Try
-                Dim correo As New MailMessage()
-                'Destino del Correo
-                correo.To.Add(Para)
-                ' objeto que lleva el asunto del correo
-                correo.Subject = Asunto
-                ' objeto que envia el cuerpo del mensaje de correo
-                correo.Body = Cuerpo
-                correo.IsBodyHtml = True
-                'Prioridad del correo
-                correo.Priority = MailPriority.Normal
+                Using correo As New MailMessage()
+                    'Destino del Correo
+                    correo.To.Add(Para)
+                    ' objeto que lleva el asunto del correo
+                    correo.Subject = Asunto
+                    ' objeto que envia el cuerpo del mensaje de correo
+                    correo.Body = Cuerpo
+                    correo.IsBodyHtml = True
+                    'Prioridad del correo
+                    correo.Priority = MailPriority.Normal
 
-                'Envia el correo
-                client.Send(correo)
+                    'Envia el correo
+                    client.Send(correo)
+                End Using
 
                 Return True
             Catch ex As Exception
                 Throw New Exception("Tareas/Mail/Exception: " & ex.Message())
+            Finally
+                client.Dispose()
             End Try
         End Function
 
