@@ -17,7 +17,7 @@ Public Class AddTaskService
 
         ' These constructors run before the Try, so an exception from them, such as a missing
         ' connection string entry, reaches the caller instead of becoming False.
-        Dim g As New GarviLia.Tareas.GestorTarea(ConfigurationManager.ConnectionStrings("DaltaNoEntities").ConnectionString)
+        Dim gt As New GarviLia.Tareas.GestorTarea(ConfigurationManager.ConnectionStrings("DaltaNoEntities").ConnectionString)
         Dim gf As New GarviLia.Proyectos.Fases.GestorFase(ConfigurationManager.ConnectionStrings("DaltaNoEntities").ConnectionString)
         Dim gr As New GarviLia.Recursos.GestorRecurso(ConfigurationManager.ConnectionStrings("DaltaNoEntities").ConnectionString)
         Dim ge As New GarviLia.Definiciones.Estados.GestorEstado(ConfigurationManager.ConnectionStrings("DaltaNoEntities").ConnectionString)
@@ -43,7 +43,7 @@ Public Class AddTaskService
             If FechaFin.HasValue Then t.FechaFin = FechaFin
 
             ' True is returned only after AñadirTarea completes without throwing.
-            g.AñadirTarea(t)
+            gt.AñadirTarea(t)
             Return True
         Catch ex As Exception
             Return False
