@@ -33,7 +33,7 @@ Partial Public Class AddRecurso
                         TextBoxDNI.Text = .DNI
                         TextBoxNombre.Text = .Nombre
                         TextBoxApellido1.Text = .PrimerApellido
-                        TextBoxApellido2.Text = .SegundoApelldio
+                        TextBoxApellido2.Text = .SegundoApellido
                         TextBoxDireccion.Text = .Direccion
                         TextBoxPoblacion.Text = .Poblacion
                         TextBoxCP.Text = .CodigoPostal
@@ -135,7 +135,7 @@ Partial Public Class AddRecurso
             Recurso.DNI = TextBoxDNI.Text
             Recurso.Nombre = TextBoxNombre.Text
             Recurso.PrimerApellido = TextBoxApellido1.Text
-            Recurso.SegundoApelldio = TextBoxApellido2.Text
+            Recurso.SegundoApellido = TextBoxApellido2.Text
             Recurso.Direccion = TextBoxDireccion.Text
             Recurso.Poblacion = TextBoxPoblacion.Text
             Recurso.CodigoPostal = TextBoxCP.Text

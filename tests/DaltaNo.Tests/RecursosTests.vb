@@ -17,7 +17,7 @@ Public Class RecursosTests
         gestor.AñadirRecurso(recurso)
         recurso.DNI = "33333333P"
         recurso.Nombre = "Luis Miguel"
-        recurso.SegundoApelldio = "Santana"
+        recurso.SegundoApellido = "Santana"
         recurso.CosteHora = 30.5
         recurso.IsBaja = True
         gestor.ModificarRecurso(recurso)

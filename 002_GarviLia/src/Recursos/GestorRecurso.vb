@@ -47,7 +47,7 @@ Namespace Recursos
                     entity.DNI = recurso.DNI
                     entity.Nombre = recurso.Nombre
                     entity.PrimerApellido = recurso.PrimerApellido
-                    entity.SegundoApellido = recurso.SegundoApelldio
+                    entity.SegundoApellido = recurso.SegundoApellido
                     entity.Direccion = recurso.Direccion
                     entity.Poblacion = recurso.Poblacion
                     entity.CodigoPostal = recurso.CodigoPostal
@@ -83,7 +83,7 @@ Namespace Recursos
                     entity.DNI = recurso.DNI
                     entity.Nombre = recurso.Nombre
                     entity.PrimerApellido = recurso.PrimerApellido
-                    entity.SegundoApellido = recurso.SegundoApelldio
+                    entity.SegundoApellido = recurso.SegundoApellido
                     entity.Direccion = recurso.Direccion
                     entity.Poblacion = recurso.Poblacion
                     entity.CodigoPostal = recurso.CodigoPostal

@@ -62,7 +62,7 @@ Namespace Recursos
             End Set
         End Property
 
-        Public Property SegundoApelldio() As String
+        Public Property SegundoApellido() As String
             Get
                 Return sSegundoApellido
             End Get
@@ -194,12 +194,12 @@ Namespace Recursos
 #Region "Métodos"
         ''' <summary>
         ''' Joins the three name parts with single spaces. Nothing joins as an empty string, so
-        ''' Nombre "A", PrimerApellido "B" and an empty SegundoApelldio give "A B " with a trailing
+        ''' Nombre "A", PrimerApellido "B" and an empty SegundoApellido give "A B " with a trailing
         ''' space.
         ''' </summary>
         Public Overrides Function ToString() As String
 
-            Return Nombre & " " & PrimerApellido & " " & SegundoApelldio
+            Return Nombre & " " & PrimerApellido & " " & SegundoApellido
 
         End Function
 
