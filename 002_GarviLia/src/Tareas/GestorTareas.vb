@@ -117,10 +117,9 @@ Namespace Tareas
         ''' </summary>
         Private Function ObtenerTarea(ByVal dbContext As DaltaNoEntities, ByVal TareaID As Long) As tblTarea
             Try
-                Dim cTarea As tblTarea = (From t In dbContext.tblTarea
-                                            Where t.TareaID = TareaID
-                                            ).First
-                Return cTarea
+                Return (From t In dbContext.tblTarea
+                        Where t.TareaID = TareaID
+                        ).First
             Catch ex As Exception
                 Throw New Exception("GestorTarea/ObtenerTarea/Exception: " & ex.Message)
             End Try
@@ -132,11 +131,10 @@ Namespace Tareas
         ''' </summary>
         Public Function ListarTareasPendientesPorRecurso(RecursoID As Object) As List(Of Tarea)
             Dim lTareas As New List(Of Tarea)
-            Dim cFase As New GestorFase(sConexionBBDD)
-            Dim cPrioridad As New Definiciones.Prioridades.GestorPrioridad(sConexionBBDD)
-            Dim cEstado As New Definiciones.Estados.GestorEstado(sConexionBBDD)
-            Dim cRecurso As New Recursos.GestorRecurso(sConexionBBDD)
-            Dim cTarea As Tarea
+            Dim gestorFase As New GestorFase(sConexionBBDD)
+            Dim gestorPrioridad As New Definiciones.Prioridades.GestorPrioridad(sConexionBBDD)
+            Dim gestorEstado As New Definiciones.Estados.GestorEstado(sConexionBBDD)
+            Dim gestorRecurso As New Recursos.GestorRecurso(sConexionBBDD)
             Using Db As New DaltaNoEntities(sConexionBBDD)
                 Try
                     Dim cTareas = From t In Db.tblTarea
@@ -145,11 +143,10 @@ Namespace Tareas
                                         Select t
                     ' Each row triggers one lookup through each of the four managers, so the
                     ' number of calls grows with the number of tasks.
-                    For Each Tareas As tblTarea In cTareas
-                        cTarea = New Tarea(Tareas.TareaID, cFase.ObtenerFase(Tareas.FaseID), cRecurso.ObtenerRecurso(Tareas.RecursoID),
-                                Tareas.Asunto, cPrioridad.ObtenerPrioridad(Tareas.PrioridadID), cEstado.ObtenerEstado(Tareas.EstadoID),
-                                Tareas.Progreso, Tareas.FechaInicio, Tareas.FechaPrevisionFin, Tareas.IsBaja, Tareas.Observaciones, Tareas.FechaFin)
-                        lTareas.Add(cTarea)
+                    For Each oTarea As tblTarea In cTareas
+                        lTareas.Add(New Tarea(oTarea.TareaID, gestorFase.ObtenerFase(oTarea.FaseID), gestorRecurso.ObtenerRecurso(oTarea.RecursoID),
+                                oTarea.Asunto, gestorPrioridad.ObtenerPrioridad(oTarea.PrioridadID), gestorEstado.ObtenerEstado(oTarea.EstadoID),
+                                oTarea.Progreso, oTarea.FechaInicio, oTarea.FechaPrevisionFin, oTarea.IsBaja, oTarea.Observaciones, oTarea.FechaFin))
                     Next
                     Return lTareas
                 Catch ex As Exception
@@ -163,20 +160,18 @@ Namespace Tareas
         ''' their managers. An unknown TareaID throws the wrapped exception.
         ''' </summary>
         Public Function ObtenerTarea(TareaID As Long) As Tarea
-            Dim cTareaObjeto As Tarea
-            Dim cFase As New GestorFase(sConexionBBDD)
-            Dim cPrioridad As New Definiciones.Prioridades.GestorPrioridad(sConexionBBDD)
-            Dim cEstado As New Definiciones.Estados.GestorEstado(sConexionBBDD)
-            Dim cRecurso As New Recursos.GestorRecurso(sConexionBBDD)
+            Dim gestorFase As New GestorFase(sConexionBBDD)
+            Dim gestorPrioridad As New Definiciones.Prioridades.GestorPrioridad(sConexionBBDD)
+            Dim gestorEstado As New Definiciones.Estados.GestorEstado(sConexionBBDD)
+            Dim gestorRecurso As New Recursos.GestorRecurso(sConexionBBDD)
             Using Db As New DaltaNoEntities(sConexionBBDD)
                 Try
-                    Dim cTarea As tblTarea = (From t In Db.tblTarea
+                    Dim oTarea As tblTarea = (From t In Db.tblTarea
                                                 Where t.TareaID = TareaID
                                                 Select t).First
-                    cTareaObjeto = New Tarea(cTarea.TareaID, cFase.ObtenerFase(cTarea.FaseID), cRecurso.ObtenerRecurso(cTarea.RecursoID), cTarea.Asunto,
-                                             cPrioridad.ObtenerPrioridad(cTarea.PrioridadID), cEstado.ObtenerEstado(cTarea.EstadoID), cTarea.Progreso,
-                                             cTarea.FechaInicio, cTarea.FechaPrevisionFin, cTarea.IsBaja, cTarea.Observaciones, cTarea.FechaFin)
-                    Return cTareaObjeto
+                    Return New Tarea(oTarea.TareaID, gestorFase.ObtenerFase(oTarea.FaseID), gestorRecurso.ObtenerRecurso(oTarea.RecursoID), oTarea.Asunto,
+                                             gestorPrioridad.ObtenerPrioridad(oTarea.PrioridadID), gestorEstado.ObtenerEstado(oTarea.EstadoID), oTarea.Progreso,
+                                             oTarea.FechaInicio, oTarea.FechaPrevisionFin, oTarea.IsBaja, oTarea.Observaciones, oTarea.FechaFin)
                 Catch ex As Exception
                     Throw New Exception("GestorRecurso/ObtenerRecurso/Exception: " & ex.Message)
                 End Try
@@ -214,7 +209,7 @@ Namespace Tareas
         Dim sObservaciones As String
         Dim cPrioridad As Definiciones.Prioridades.Prioridad
         Dim cEstado As Definiciones.Estados.Estado
-        Dim lProgresso As Integer
+        Dim iProgreso As Integer
         Dim dFechaInicio As Date
         Dim dFechaPrevisionFin As Date
         Dim dFechaFin As Nullable(Of Date)
@@ -285,10 +280,10 @@ Namespace Tareas
 
         Public Property Progreso As Integer
             Get
-                Return lProgresso
+                Return iProgreso
             End Get
             Set(ByVal value As Integer)
-                lProgresso = value
+                iProgreso = value
             End Set
         End Property
 
@@ -345,7 +340,7 @@ Namespace Tareas
             sAsunto = Asunto
             cPrioridad = Prioridad
             cEstado = Estado
-            lProgresso = Progreso
+            iProgreso = Progreso
             dFechaInicio = FechaInicio
             dFechaPrevisionFin = FechaPrevisionFin
             bBaja = Baja
