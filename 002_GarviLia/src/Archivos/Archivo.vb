@@ -7,8 +7,8 @@ Public Class Archivo
 
 #Region "Propiedades"
     ''' <summary>
-    ''' AñadirArchivo overwrites this after saving, so the caller ends up with the ID read back from
-    ''' the table.
+    ''' AñadirArchivo overwrites this after saving, so the caller ends up with the ID the database
+    ''' gave the new row.
     ''' </summary>
     Private lArchivoID As Long
     Public Property ArchivoID() As Long

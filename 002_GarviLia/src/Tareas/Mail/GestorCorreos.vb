@@ -11,7 +11,7 @@ Namespace Tareas.Mail
             ' With no arguments, host, port and sender come from the mailSettings section of the
             ' configuration file, since no From address is set here.
             Dim client As New SmtpClient()
-            ' Mono's SmtpClient reads only host, port and sender: the delivery method and pickup folder are taken here
+            ' Mono's SmtpClient does not take the delivery method or pickup folder from mailSettings, so they are set here
             Dim smtp = CType(System.Configuration.ConfigurationManager.GetSection("system.net/mailSettings/smtp"), System.Net.Configuration.SmtpSection)
             If smtp IsNot Nothing AndAlso smtp.DeliveryMethod = SmtpDeliveryMethod.SpecifiedPickupDirectory Then client.DeliveryMethod = smtp.DeliveryMethod : client.PickupDirectoryLocation = smtp.SpecifiedPickupDirectory.PickupDirectoryLocation
             Try
