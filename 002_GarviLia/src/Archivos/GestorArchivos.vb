@@ -15,7 +15,6 @@ Public Class GestorArchivos
         End Set
     End Property
 
-    Private BBDDContex As TeldeTo.DaltaNoEntities
 
 
     Public Sub New(ByVal Conexion As String)
@@ -23,7 +22,7 @@ Public Class GestorArchivos
     End Sub
 
     Public Sub AñadirArchivo(ByRef archivo As Archivo)
-        Using BBDDContex As New TeldeTo.DaltaNoEntities(sConexionBBDD)
+        Using dbContext As New TeldeTo.DaltaNoEntities(sConexionBBDD)
             Try
                 Dim tblArchivo As New TeldeTo.tblArchivo
                 tblArchivo.ArchivoID = archivo.ArchivoID
@@ -34,9 +33,9 @@ Public Class GestorArchivos
                 tblArchivo.Ubicacion = archivo.Ubicacion
                 tblArchivo.FechaAlta = archivo.FechaAlta
                 tblArchivo.IsBaja = archivo.IsBaja
-                BBDDContex.tblArchivo.AddObject(tblArchivo)
+                dbContext.tblArchivo.AddObject(tblArchivo)
 
-                BBDDContex.SaveChanges()
+                dbContext.SaveChanges()
 
                 ' After the save, the entity holds the ArchivoID the database gave the new row.
                 archivo.ArchivoID = Convert.ToInt64(tblArchivo.ArchivoID)
@@ -50,13 +49,13 @@ Public Class GestorArchivos
     End Sub
 
     Public Sub ModificarArchivo(ByVal archivo As Archivo)
-        Using BBDDContex As New TeldeTo.DaltaNoEntities(sConexionBBDD)
+        Using dbContext As New TeldeTo.DaltaNoEntities(sConexionBBDD)
             Try
-                Dim tblArchivo As TeldeTo.tblArchivo = ObtenerArchivo(BBDDContex, archivo.ArchivoID)
+                Dim tblArchivo As TeldeTo.tblArchivo = ObtenerArchivo(dbContext, archivo.ArchivoID)
 
                 ' The entity is detached before the edits and re-added with state Modified, so the
                 ' save writes every copied column, not only the ones tracked as changed.
-                BBDDContex.tblArchivo.Detach(tblArchivo)
+                dbContext.tblArchivo.Detach(tblArchivo)
                 ' ArchivoID and FechaAlta are not copied, so their stored values stay as they are.
                 tblArchivo.ProyectoID = archivo.ProyectoID
                 tblArchivo.SubCategoriaID = archivo.SubCategoriaID
@@ -65,9 +64,9 @@ Public Class GestorArchivos
                 tblArchivo.Observaciones = archivo.Observaciones
                 tblArchivo.IsBaja = archivo.IsBaja
 
-                BBDDContex.tblArchivo.AddObject(tblArchivo)
-                BBDDContex.ObjectStateManager.ChangeObjectState(tblArchivo, Data.EntityState.Modified)
-                BBDDContex.SaveChanges()
+                dbContext.tblArchivo.AddObject(tblArchivo)
+                dbContext.ObjectStateManager.ChangeObjectState(tblArchivo, Data.EntityState.Modified)
+                dbContext.SaveChanges()
 
             Catch ex As Exception
                 Throw New Exception("GestorArchivo/ModificarArchivo/Exception: " & ex.Message)
@@ -76,12 +75,12 @@ Public Class GestorArchivos
     End Sub
 
     Public Sub EliminarArchivo(ByVal archivo As Archivo)
-        Using BBDDContex As New TeldeTo.DaltaNoEntities(sConexionBBDD)
+        Using dbContext As New TeldeTo.DaltaNoEntities(sConexionBBDD)
             Try
-                Dim entities As TeldeTo.tblArchivo = ObtenerArchivo(BBDDContex, archivo.ArchivoID)
+                Dim tblArchivo As TeldeTo.tblArchivo = ObtenerArchivo(dbContext, archivo.ArchivoID)
 
-                BBDDContex.tblArchivo.DeleteObject(entities)
-                BBDDContex.SaveChanges()
+                dbContext.tblArchivo.DeleteObject(tblArchivo)
+                dbContext.SaveChanges()
 
             Catch ex As Exception
                 ' Any failure here, including an ArchivoID with no row, ends with this same
@@ -102,12 +101,10 @@ Public Class GestorArchivos
     End Function
 
     Public Function ObtenerArchivo(ByVal ArchivoID As Long) As Archivo
-        Using BBDDContex As New TeldeTo.DaltaNoEntities(sConexionBBDD)
+        Using dbContext As New TeldeTo.DaltaNoEntities(sConexionBBDD)
             Try
-                Dim tblArchivo As TeldeTo.tblArchivo = BBDDContex.tblArchivo.Where(Function(a) a.ArchivoID = ArchivoID).First()
-                Dim archivo = New Archivo(Convert.ToInt64(tblArchivo.ArchivoID), Convert.ToInt64(tblArchivo.ProyectoID), Convert.ToInt64(tblArchivo.SubCategoriaID), tblArchivo.Nombre, tblArchivo.Ubicacion, tblArchivo.FechaAlta, tblArchivo.IsBaja, tblArchivo.Observaciones)
-
-                Return archivo
+                Dim tblArchivo As TeldeTo.tblArchivo = dbContext.tblArchivo.Where(Function(a) a.ArchivoID = ArchivoID).First()
+                Return New Archivo(Convert.ToInt64(tblArchivo.ArchivoID), Convert.ToInt64(tblArchivo.ProyectoID), Convert.ToInt64(tblArchivo.SubCategoriaID), tblArchivo.Nombre, tblArchivo.Ubicacion, tblArchivo.FechaAlta, tblArchivo.IsBaja, tblArchivo.Observaciones)
             Catch ex As Exception
                 Throw New Exception("GestorArchivos/ObtenerArchivo/Exception: " & ex.Message)
             End Try

@@ -4,7 +4,6 @@ Namespace Horas
 ''' </summary>
 Public Class GestorHora
     Private sConexionBBDD As String
-    Private BBDDContex As TeldeTo.DaltaNoEntities
 
     Public Property ConexionBBDD() As String
         Get
@@ -91,16 +90,16 @@ Public Class GestorHora
     Public Function ObtenerHora(ByVal HoraID As Long) As Hora
         ' Tarea and Recurso are rebuilt through their own managers on the same connection string;
         ' an error from either is wrapped with the prefix below.
-        Dim objRecurso As New Recursos.GestorRecurso(sConexionBBDD)
-        Dim objTarea As New Tareas.GestorTarea(sConexionBBDD)
+        Dim gestorRecurso As New Recursos.GestorRecurso(sConexionBBDD)
+        Dim gestorTarea As New Tareas.GestorTarea(sConexionBBDD)
         Dim dbContext = New TeldeTo.DaltaNoEntities(sConexionBBDD)
         Try
             Dim objHora = ObtenerHora(dbContext, HoraID)
 
             ObtenerHora = New Hora(objHora.HoraID, _
                                    objHora.Fecha, _
-                                   objTarea.ObtenerTarea(objHora.TareaID), _
-                                   objRecurso.ObtenerRecurso(objHora.RecursoID), _
+                                   gestorTarea.ObtenerTarea(objHora.TareaID), _
+                                   gestorRecurso.ObtenerRecurso(objHora.RecursoID), _
                                    objHora.Horas, _
                                    objHora.Observaciones)
         Catch ex As Exception

@@ -15,7 +15,6 @@ Public Class GestorProyecto
     ''' Conexión a la base de datos
     ''' </summary>
     Private sConexionBBDD As String
-    Private BBDDContex As TeldeTo.DaltaNoEntities
 
     ''' <summary>
     ''' Changing this only affects calls made after the change, since each method builds its context
@@ -202,9 +201,7 @@ Public Class GestorProyecto
     Private Function ObtenerProyecto(ByVal dbContext As TeldeTo.DaltaNoEntities, ByVal ProyectoID As Int64) As TeldeTo.tblProyecto
         Try
 
-            Dim tblProyecto As TeldeTo.tblProyecto = dbContext.tblProyecto.Where(Function(p) p.ProyectoID = ProyectoID).First
-
-            Return tblProyecto
+            Return dbContext.tblProyecto.Where(Function(p) p.ProyectoID = ProyectoID).First
 
         Catch ex As Exception
             Throw New Exception("GestorProyecto/ObtenerProyecto/Exception: " & ex.Message)
@@ -228,19 +225,17 @@ Public Class GestorProyecto
                 ' Estado and Cliente are resolved through their own gestores, built from the same
                 ' connection string.
                 Dim tblProyecto As TeldeTo.tblProyecto = dbContext.tblProyecto.Where(Function(p) p.ProyectoID = ProyectoID).First
-                Dim Proyecto As New Proyecto(tblProyecto.ProyectoID, _
-                                             tblProyecto.Nombre, _
-                                             gestorEstado.ObtenerEstado(tblProyecto.EstadoID), _
-                                             gestorCliente.ObtenerCliente(tblProyecto.ClienteID), _
-                                             tblProyecto.FechaInicio, _
-                                             tblProyecto.FechaFin, _
-                                             tblProyecto.ImporteTotal, _
-                                             tblProyecto.FechaAlta, _
-                                             tblProyecto.IsBaja, _
-                                             tblProyecto.Descripcion, _
-                                             tblProyecto.FechaCerrado)
-
-                Return Proyecto
+                Return New Proyecto(tblProyecto.ProyectoID, _
+                                    tblProyecto.Nombre, _
+                                    gestorEstado.ObtenerEstado(tblProyecto.EstadoID), _
+                                    gestorCliente.ObtenerCliente(tblProyecto.ClienteID), _
+                                    tblProyecto.FechaInicio, _
+                                    tblProyecto.FechaFin, _
+                                    tblProyecto.ImporteTotal, _
+                                    tblProyecto.FechaAlta, _
+                                    tblProyecto.IsBaja, _
+                                    tblProyecto.Descripcion, _
+                                    tblProyecto.FechaCerrado)
 
             Catch ex As Exception
                 Throw New Exception("GestorProyecto/ObtenerProyecto/Exception: " & ex.Message)
@@ -255,9 +250,7 @@ Public Class GestorProyecto
     Private Function ObtenerRecurso(ByVal dbContext As TeldeTo.DaltaNoEntities, ByVal RecursoID As Object) As TeldeTo.tblRecurso
         Try
 
-            Dim tblRecurso As TeldeTo.tblRecurso = dbContext.tblRecurso.Where(Function(r) r.RecursoID = RecursoID).First
-
-            Return tblRecurso
+            Return dbContext.tblRecurso.Where(Function(r) r.RecursoID = RecursoID).First
 
         Catch ex As Exception
             Throw New Exception("GestorRecurso/ObtenerRecurso/Exception: " & ex.Message)

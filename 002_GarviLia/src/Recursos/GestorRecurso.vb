@@ -10,7 +10,6 @@ Namespace Recursos
 
 #Region "Propiedades"
         Dim sConexionBBDD As String
-        Dim BBDDContex As DaltaNoEntities
 
         Public Property ConexionBBDD() As String
             Get
@@ -67,8 +66,8 @@ Namespace Recursos
         End Sub
 
         ''' <summary>
-        ''' Looks the row up by RecursoID and overwrites every column except RecursoID and DNI, so
-        ''' this method never changes those two.
+        ''' Looks the row up by RecursoID and overwrites every column except RecursoID, so this
+        ''' method never changes that one.
         ''' </summary>
         Public Sub ModificarRecurso(ByVal recurso As Recurso)
             Using dbContext = New DaltaNoEntities(sConexionBBDD)
@@ -127,10 +126,8 @@ Namespace Recursos
         Private Function ObtenerRecurso(ByVal dbContext As DaltaNoEntities, ByVal RecursoID As Object) As tblRecurso
 
             Try
-                Dim hora As tblRecurso = (From r In dbContext.tblRecurso
-                                      Where r.RecursoID = CType(RecursoID, Guid)).First()
-
-                Return hora
+                Return (From r In dbContext.tblRecurso
+                        Where r.RecursoID = CType(RecursoID, Guid)).First()
             Catch ex As Exception
                 Throw New Exception("GestorRecurso/ObtenerRecurso/Exception: " & ex.Message())
             End Try
@@ -145,16 +142,15 @@ Namespace Recursos
             Using dbContext = New DaltaNoEntities(Me.sConexionBBDD)
                 Try
 
-                    Dim recurso As tblRecurso = (From r In dbContext.tblRecurso
+                    Dim entity As tblRecurso = (From r In dbContext.tblRecurso
                                                   Where r.RecursoID = CType(RecursoID, Guid)).First()
 
 
                     ' The constructor takes Telefono, Email, CosteHora, ColorID and IsBaja before
                     ' the optional SegundoApellido, Direccion, Poblacion and CodigoPostal, so the
                     ' order differs from the columns.
-                    Dim o As New Recurso(recurso.RecursoID, recurso.DNI, recurso.Nombre, recurso.PrimerApellido, recurso.Telefono, recurso.Email,
-                                         recurso.CosteHora, recurso.ColorID, recurso.IsBaja, recurso.SegundoApellido, recurso.Direccion, recurso.Poblacion, recurso.CodigoPostal)
-                    Return o
+                    Return New Recurso(entity.RecursoID, entity.DNI, entity.Nombre, entity.PrimerApellido, entity.Telefono, entity.Email,
+                                       entity.CosteHora, entity.ColorID, entity.IsBaja, entity.SegundoApellido, entity.Direccion, entity.Poblacion, entity.CodigoPostal)
                 Catch ex As Exception
                     Throw New Exception("GestorRecurso/ObtenerRecurso/Exception: " & ex.Message())
                 End Try

@@ -11,7 +11,6 @@ Namespace Tareas
     ''' </summary>
     Public Class GestorTarea
         Private sConexionBBDD As String
-        Private BBDDContex As DaltaNoEntities
 
         ''' <summary>
         ''' A new value only affects later calls, because no context outlives a single method call.

@@ -14,7 +14,6 @@ Public Class GestorCliente
     ''' entity stays tracked between calls, and a changed ConexionBBDD applies from the next call.
     ''' </summary>
     Private sConexionBBDD As String
-    Private BBDDContex As DaltaNoEntities
 
 #End Region
 
@@ -167,17 +166,14 @@ Public Class GestorCliente
     ''' <returns>Devuelve una lista (List) de objetos Cliente</returns>
     Public Function ListarClientes() As List(Of Cliente)
         Dim lCliente As New List(Of Cliente)
-        Dim Cliente_ As Cliente
         Using dbContext As New DaltaNoEntities(sConexionBBDD)
             Try
                 ' No ordering is applied, and clients with IsBaja True are included. An empty
                 ' table gives an empty list.
                 Dim ListaEntity = From c In dbContext.tblCliente Select c
                 For Each Entity As tblCliente In ListaEntity
-                    Cliente_ = New Cliente(CLng(Entity.ClienteID), Entity.CIF, Entity.Nombre, Entity.IsBaja, Entity.Direccion, Entity.Poblacion, Entity.CodigoPostal, Entity.Telefono, Entity.Fax, Entity.Email, _
-                                           Entity.PersonaContacto)
-
-                    lCliente.Add(Cliente_)
+                    lCliente.Add(New Cliente(CLng(Entity.ClienteID), Entity.CIF, Entity.Nombre, Entity.IsBaja, Entity.Direccion, Entity.Poblacion, Entity.CodigoPostal, Entity.Telefono, Entity.Fax, Entity.Email, _
+                                             Entity.PersonaContacto))
                 Next
                 Return lCliente
             Catch ex As Exception

@@ -14,7 +14,6 @@ Public Class GestorEstado
     ''' tracked between calls.
     ''' </summary>
     Private sConexionBBDD As String
-    Private BBDDContex As DaltaNoEntities
 
 #End Region
 

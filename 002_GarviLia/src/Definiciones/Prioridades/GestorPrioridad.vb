@@ -5,7 +5,6 @@ Namespace Definiciones.Prioridades
 ''' </summary>
 Public Class GestorPrioridad
     Private sConexionBBDD As String
-    Private BBDDContex As TeldeTo.DaltaNoEntities
 
     Public Property ConexionBBDD() As String
         Get

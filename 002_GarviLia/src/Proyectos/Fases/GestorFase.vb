@@ -7,7 +7,6 @@ Namespace Proyectos.Fases
 ''' </summary>
 Public Class GestorFase
     Private sConexionBBDD As String
-    Private BBDDContex As DaltaNoEntities
 
     Public Property ConexionBBDD() As String
         Get
@@ -126,9 +125,7 @@ Public Class GestorFase
                 Dim dbFase As TeldeTo.tblFase = (From f As tblFase In dbContext.tblFase _
                                                             Where f.FaseID = FaseID).First()
 
-                Dim oFase As New Fase(dbFase.FaseID, dbFase.ProyectoID, dbFase.Nombre, dbFase.Horas, dbFase.OrdenPresentacion)
-
-                Return oFase
+                Return New Fase(dbFase.FaseID, dbFase.ProyectoID, dbFase.Nombre, dbFase.Horas, dbFase.OrdenPresentacion)
 
             Catch ex As Exception
                 Throw New Exception("GestorFase/ObtenerFase/Exception: " & ex.Message)
@@ -156,12 +153,11 @@ Public Class GestorFase
 
                 For Each iterEach In iterFases
 
-                    Dim oFase As Fase = New Fase(iterEach.FaseID,
-                                                 iterEach.ProyectoID,
-                                                 iterEach.Nombre,
-                                                 iterEach.Horas,
-                                                 iterEach.OrdenPresentacion)
-                    oList.Add(oFase)
+                    oList.Add(New Fase(iterEach.FaseID,
+                                       iterEach.ProyectoID,
+                                       iterEach.Nombre,
+                                       iterEach.Horas,
+                                       iterEach.OrdenPresentacion))
 
                 Next
 

@@ -75,7 +75,6 @@ End Class
 Public Class GestorGasto
 
     Private sConexionBBDD As String
-    Private BBDDContex As DaltaNoEntities
 
     Public Property ConexionBBDD() As String
         Get
@@ -192,9 +191,7 @@ Public Class GestorGasto
                 Dim dbGasto As TeldeTo.tblGasto = (From g As tblGasto In dbContext.tblGasto _
                                                             Where g.GastoID = GastoID).First()
 
-                Dim oGasto As New Gasto(dbGasto.GastoID, dbGasto.ProyectoID, dbGasto.Nombre, dbGasto.OrdenPresentacion)
-
-                Return oGasto
+                Return New Gasto(dbGasto.GastoID, dbGasto.ProyectoID, dbGasto.Nombre, dbGasto.OrdenPresentacion)
 
             Catch ex As Exception
                 Throw New Exception("GestorGasto/ObtenerGasto/Exception: " & ex.Message)
@@ -220,11 +217,10 @@ Public Class GestorGasto
                 Dim iterEach As tblGasto
                 For Each iterEach In iterGastos
 
-                    Dim oGasto As Gasto = New Gasto(iterEach.GastoID,
-                                                    iterEach.ProyectoID,
-                                                    iterEach.Nombre,
-                                                    iterEach.OrdenPresentacion)
-                    oList.Add(oGasto)
+                    oList.Add(New Gasto(iterEach.GastoID,
+                                        iterEach.ProyectoID,
+                                        iterEach.Nombre,
+                                        iterEach.OrdenPresentacion))
 
                 Next
 

@@ -10,7 +10,6 @@ Namespace Recursos.Gastos
 
 #Region "Propiedades"
         Dim sConexionBBDD As String
-        Dim BBDDContex As DaltaNoEntities
 
         Public Property ConexionBBDD() As String
             Get
@@ -104,13 +103,9 @@ Namespace Recursos.Gastos
         ''' time part than the stored one finds no row.
         ''' </summary>
         Private Function ObtenerGastoRecurso(ByVal dbContext As DaltaNoEntities, ByVal GastoID As Long, ByVal Fecha As Date, ByVal RecursoID As Object) As tblGastoRecurso
-            Dim gastoRecurso As tblGastoRecurso
-
             Try
-                gastoRecurso = (From gr In dbContext.tblGastoRecurso
-                                      Where gr.GastoID = GastoID And gr.Fecha = Fecha And gr.RecursoID = CType(RecursoID, Guid)).First()
-
-                Return gastoRecurso
+                Return (From gr In dbContext.tblGastoRecurso
+                        Where gr.GastoID = GastoID And gr.Fecha = Fecha And gr.RecursoID = CType(RecursoID, Guid)).First()
             Catch ex As Exception
                 Throw New Exception("GestorGastosRecurso/ObtenerGastoRecurso/Exception: " & ex.Message())
             End Try
@@ -128,17 +123,17 @@ Namespace Recursos.Gastos
             Using dbContext = New DaltaNoEntities(sConexionBBDD)
                 Try
 
-                    Dim o_Gasto As tblGastoRecurso = (From gr In dbContext.tblGastoRecurso
+                    Dim entity As tblGastoRecurso = (From gr In dbContext.tblGastoRecurso
                                                   Where gr.GastoID = GastoID And gr.Fecha = Fecha And gr.RecursoID = CType(RecursoID, Guid)).First()
 
                     ' Errors from the nested lookups are caught below as well and rethrown with
                     ' one more prefix.
-                    Return New Gasto(gestorGastoProyecto.ObtenerGasto(o_Gasto.GastoID),
-                                         gestorRecursos.ObtenerRecurso(o_Gasto.RecursoID),
-                                         o_Gasto.Fecha,
-                                         o_Gasto.Importe,
-                                         o_Gasto.IsPersonal,
-                                         o_Gasto.Observaciones)
+                    Return New Gasto(gestorGastoProyecto.ObtenerGasto(entity.GastoID),
+                                         gestorRecursos.ObtenerRecurso(entity.RecursoID),
+                                         entity.Fecha,
+                                         entity.Importe,
+                                         entity.IsPersonal,
+                                         entity.Observaciones)
                 Catch ex As Exception
                     Throw New Exception("GestorHoras/ObtenerHora/Exception: " & ex.Message())
                 End Try
