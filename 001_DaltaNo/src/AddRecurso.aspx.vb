@@ -8,11 +8,7 @@ Partial Public Class AddRecurso
 
     Dim Key As Guid
 
-    Public Sub New()
-        AddHandler Me.Load, AddressOf Page_Load
-    End Sub
-
-    Private Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Try
             If Not IsPostBack Then
                 DropDownListPerfiles.DataSource = Roles.GetAllRoles()
@@ -63,8 +59,8 @@ Partial Public Class AddRecurso
 
     Private Sub ButtonGuardar_Click(sender As Object, e As System.EventArgs) Handles ButtonGuardar.Click
         Dim RecursosManager As GestorRecurso
-        Dim MemeberShipRecurso As MembershipUser
-        Dim MemeberShipStatus As New MembershipCreateStatus
+        Dim MemberShipRecurso As MembershipUser
+        Dim MemberShipStatus As MembershipCreateStatus
         Dim Activo As Boolean
         Dim Recurso As Recurso
 
@@ -72,24 +68,24 @@ Partial Public Class AddRecurso
         Try
 
             'Creamos el Usuario
-            Activo = IIf(CheckBoxBaja.Checked = False, True, False)
+            Activo = Not CheckBoxBaja.Checked
 
             ' CreateUser reports failure through the status value and returns Nothing rather than
             ' throwing. The approved flag is the inverse of the inactive checkbox, so an inactive
             ' resource gets a login that cannot sign in.
-            MemeberShipRecurso = Membership.CreateUser(TextBoxUserName.Text, TextBoxPassword.Text, _
-                                                       TextBoxEmail.Text, Nothing, Nothing, Activo, MemeberShipStatus)
+            MemberShipRecurso = Membership.CreateUser(TextBoxUserName.Text, TextBoxPassword.Text, _
+                                                       TextBoxEmail.Text, Nothing, Nothing, Activo, MemberShipStatus)
 
 
             ' The login and its role are created before the resource is stored. If the resource
             ' can't be stored, the account and its role are deleted again.
-            If Not IsNothing(MemeberShipRecurso) Then
+            If Not IsNothing(MemberShipRecurso) Then
                 Try
                     'Asignamos el rol sobre el usuario
-                    Roles.AddUserToRole(MemeberShipRecurso.UserName, DropDownListPerfiles.SelectedValue)
+                    Roles.AddUserToRole(MemberShipRecurso.UserName, DropDownListPerfiles.SelectedValue)
 
                     'creamos la clase recurso y asignamos los valores oportunos
-                    Recurso = New Recurso(MemeberShipRecurso.ProviderUserKey, TextBoxDNI.Text, _
+                    Recurso = New Recurso(MemberShipRecurso.ProviderUserKey, TextBoxDNI.Text, _
                                           TextBoxNombre.Text, TextBoxApellido1.Text, TextBoxTelefono.Text, _
                                           TextBoxEmail.Text, TextBoxCosteHora.Text, TextBoxColorID.Text, _
                                           CheckBoxBaja.Checked, TextBoxApellido2.Text, TextBoxDireccion.Text, _
@@ -98,14 +94,14 @@ Partial Public Class AddRecurso
                     'Creamos el Recurso y se almacenam
                     RecursosManager.AñadirRecurso(Recurso)
                 Catch
-                    Membership.DeleteUser(MemeberShipRecurso.UserName, True)
+                    Membership.DeleteUser(MemberShipRecurso.UserName, True)
                     Throw
                 End Try
-                Response.Redirect("~/Pages/Recursos/Default.aspx?new=" + MemeberShipRecurso.ProviderUserKey.ToString)
+                Response.Redirect("~/Pages/Recursos/Default.aspx?new=" + MemberShipRecurso.ProviderUserKey.ToString)
             Else
                 ' This turns the creation status into an exception, so the catch block shows the
                 ' status name as its message.
-                Throw New Exception(MemeberShipStatus.ToString)
+                Throw New Exception(MemberShipStatus.ToString)
             End If
 
         Catch ex As Exception
@@ -120,8 +116,7 @@ Partial Public Class AddRecurso
 
     Private Sub ButtonModificar_Click(sender As Object, e As System.EventArgs) Handles ButtonModificar.Click
         Dim RecursosManager As GestorRecurso
-        Dim MemeberShipRecurso As MembershipUser
-        Dim MemeberShipStatus As New MembershipCreateStatus
+        Dim MemberShipRecurso As MembershipUser
         Dim Activo As Boolean
         Dim Recurso As Recurso
 
@@ -130,7 +125,8 @@ Partial Public Class AddRecurso
         Try
 
             ' The resource row is saved before the membership changes. A failure further down
-            ' leaves the row updated and the login untouched.
+            ' leaves the row updated and the login unchanged, or without its role when adding
+            ' the new role fails.
             Recurso = RecursosManager.ObtenerRecurso(Key)
             Recurso.DNI = TextBoxDNI.Text
             Recurso.Nombre = TextBoxNombre.Text
@@ -148,22 +144,22 @@ Partial Public Class AddRecurso
             'Actualizamos el recurso
             RecursosManager.ModificarRecurso(Recurso)
 
-            MemeberShipRecurso = Membership.GetUser(Key)
+            MemberShipRecurso = Membership.GetUser(Key)
 
             'Actualizamos el Roll
-            Roles.RemoveUserFromRoles(MemeberShipRecurso.UserName, Roles.GetRolesForUser(MemeberShipRecurso.UserName))
-            Roles.AddUserToRole(MemeberShipRecurso.UserName, DropDownListPerfiles.SelectedValue)
+            Roles.RemoveUserFromRoles(MemberShipRecurso.UserName, Roles.GetRolesForUser(MemberShipRecurso.UserName))
+            Roles.AddUserToRole(MemberShipRecurso.UserName, DropDownListPerfiles.SelectedValue)
 
             'Actualizamos el MemberShip
-            Activo = IIf(CheckBoxBaja.Checked = False, True, False)
+            Activo = Not CheckBoxBaja.Checked
             ' An unapproved membership user cannot log in, so marking the resource inactive also
             ' blocks its login.
-            MemeberShipRecurso.IsApproved = Activo
-            MemeberShipRecurso.Email = TextBoxEmail.Text
-            Membership.UpdateUser(MemeberShipRecurso)
+            MemberShipRecurso.IsApproved = Activo
+            MemberShipRecurso.Email = TextBoxEmail.Text
+            Membership.UpdateUser(MemberShipRecurso)
 
             
-            Response.Redirect("~/Pages/Recursos/Default.aspx?upd=" + MemeberShipRecurso.ProviderUserKey.ToString)
+            Response.Redirect("~/Pages/Recursos/Default.aspx?upd=" + MemberShipRecurso.ProviderUserKey.ToString)
             
         Catch ex As Exception
             CType(Master.FindControl("MsgBoxExcepcion"), MsgBoxException).cTextoCabecera = ex.GetType.ToString
