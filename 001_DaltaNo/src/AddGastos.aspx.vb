@@ -8,19 +8,19 @@ Public Class AddGastos
 
     Private Sub Page_Init(sender As Object, e As System.EventArgs) Handles Me.Init
         Try
-            '/Creación de variable de sesión para el control de recurso a filtrar en los GridView de horas
+            '/Creación de variable de sesión para el control de recurso a filtrar en el GridView de gastos
             Session("RecursoID") = CType(Session("CurrentUser"), Recurso).RecursoID
         Catch ex As Exception
             ' Errors are shown in the master page's modal popup instead of propagating. This needs
             ' the MsgBoxExcepcion control and its ModalPopupExtenderPanel to be present.
-            Dim MsgBox As MsgBoxException = CType(Master.FindControl("MsgBoxExcepcion"), MsgBoxException)
-            MsgBox.cTextoCabecera = ex.GetType().ToString
-            MsgBox.cTextoExcepcion = ex.Message
-            CType(MsgBox.FindControl("ModalPopupExtenderPanel"), AjaxControlToolkit.ModalPopupExtender).Show()
+            Dim MsgBoxExcepcion As MsgBoxException = CType(Master.FindControl("MsgBoxExcepcion"), MsgBoxException)
+            MsgBoxExcepcion.cTextoCabecera = ex.GetType().ToString
+            MsgBoxExcepcion.cTextoExcepcion = ex.Message
+            CType(MsgBoxExcepcion.FindControl("ModalPopupExtenderPanel"), AjaxControlToolkit.ModalPopupExtender).Show()
         End Try
     End Sub
 
-    Private Sub AddHoras_Load(sender As Object, e As System.EventArgs) Handles Me.Load
+    Private Sub AddGastos_Load(sender As Object, e As System.EventArgs) Handles Me.Load
         Try
             If Not IsPostBack Then
                 If IsNothing(Request.QueryString("date")) Then
@@ -51,8 +51,8 @@ Public Class AddGastos
                     DropDownListGastos.DataBind()
                     DropDownListGastos.SelectedValue = Gasto.Gasto.GastoID
                     CheckBoxPersonal.Checked = Gasto.IsPersonal
-                    ' 12.3 becomes "012.30". Values of 1000 or more keep all their digits, so
-                    ' 1234.5 becomes "1234.50".
+                    ' With the es-ES culture 12.3 becomes "012,30". Values of 1000 or more keep
+                    ' all their digits, so 1234.5 becomes "1234,50".
                     TextBoxImporte.Text = Gasto.Importe.ToString("000.00")
                     TextBoxObservaciones.Text = Gasto.Observaciones
 
@@ -65,10 +65,10 @@ Public Class AddGastos
                 End If
             End If
         Catch ex As Exception
-            Dim MsgBox As MsgBoxException = CType(Master.FindControl("MsgBoxExcepcion"), MsgBoxException)
-            MsgBox.cTextoCabecera = ex.GetType().ToString
-            MsgBox.cTextoExcepcion = ex.Message
-            CType(MsgBox.FindControl("ModalPopupExtenderPanel"), AjaxControlToolkit.ModalPopupExtender).Show()
+            Dim MsgBoxExcepcion As MsgBoxException = CType(Master.FindControl("MsgBoxExcepcion"), MsgBoxException)
+            MsgBoxExcepcion.cTextoCabecera = ex.GetType().ToString
+            MsgBoxExcepcion.cTextoExcepcion = ex.Message
+            CType(MsgBoxExcepcion.FindControl("ModalPopupExtenderPanel"), AjaxControlToolkit.ModalPopupExtender).Show()
         End Try
     End Sub
 
@@ -78,49 +78,49 @@ Public Class AddGastos
             ' with the current project.
             DropDownListGastos.DataBind()
         Catch ex As Exception
-            Dim MsgBox As MsgBoxException = CType(Master.FindControl("MsgBoxExcepcion"), MsgBoxException)
-            MsgBox.cTextoCabecera = ex.GetType().ToString
-            MsgBox.cTextoExcepcion = ex.Message
-            CType(MsgBox.FindControl("ModalPopupExtenderPanel"), AjaxControlToolkit.ModalPopupExtender).Show()
+            Dim MsgBoxExcepcion As MsgBoxException = CType(Master.FindControl("MsgBoxExcepcion"), MsgBoxException)
+            MsgBoxExcepcion.cTextoCabecera = ex.GetType().ToString
+            MsgBoxExcepcion.cTextoExcepcion = ex.Message
+            CType(MsgBoxExcepcion.FindControl("ModalPopupExtenderPanel"), AjaxControlToolkit.ModalPopupExtender).Show()
         End Try
     End Sub
 
 
     Private Sub ButtonGuardar_Click(sender As Object, e As System.EventArgs) Handles ButtonGuardar.Click
-        Dim GestorGasto As New GestorGasto(ConfigurationManager.ConnectionStrings("DaltaNoEntities").ConnectionString)
+        Dim GestorGastos As New GestorGasto(ConfigurationManager.ConnectionStrings("DaltaNoEntities").ConnectionString)
         Dim GestorProyectoGasto As New GarviLia.Proyectos.Gastos.GestorGasto(ConfigurationManager.ConnectionStrings("DaltaNoEntities").ConnectionString)
         Try
             Dim Gasto As New Gasto(GestorProyectoGasto.ObtenerGasto(CLng(DropDownListGastos.SelectedValue)), CType(Session("CurrentUser"), Recurso), CDate(TextBoxFecha.Text), CDbl(TextBoxImporte.Text), CheckBoxPersonal.Checked, TextBoxObservaciones.Text)
-            GestorGasto.AñadirGasto(Gasto)
+            GestorGastos.AñadirGasto(Gasto)
             ' Redirecting with the saved date clears the form and keeps that date for the next
             ' entry.
             Response.Redirect("~/Pages/HorasGastos/AddGastos.aspx?date=" & CStr(Gasto.Fecha))
         Catch ex As Exception
-            Dim MsgBox As MsgBoxException = CType(Master.FindControl("MsgBoxExcepcion"), MsgBoxException)
-            MsgBox.cTextoCabecera = ex.GetType().ToString
-            MsgBox.cTextoExcepcion = ex.Message
-            CType(MsgBox.FindControl("ModalPopupExtenderPanel"), AjaxControlToolkit.ModalPopupExtender).Show()
+            Dim MsgBoxExcepcion As MsgBoxException = CType(Master.FindControl("MsgBoxExcepcion"), MsgBoxException)
+            MsgBoxExcepcion.cTextoCabecera = ex.GetType().ToString
+            MsgBoxExcepcion.cTextoExcepcion = ex.Message
+            CType(MsgBoxExcepcion.FindControl("ModalPopupExtenderPanel"), AjaxControlToolkit.ModalPopupExtender).Show()
         End Try
     End Sub
 
     Private Sub ButtonModificar_Click(sender As Object, e As System.EventArgs) Handles ButtonModificar.Click
-        Dim GestorGasto As New GestorGasto(ConfigurationManager.ConnectionStrings("DaltaNoEntities").ConnectionString)
+        Dim GestorGastos As New GestorGasto(ConfigurationManager.ConnectionStrings("DaltaNoEntities").ConnectionString)
         Dim GestorProyectoGasto As New GarviLia.Proyectos.Gastos.GestorGasto(ConfigurationManager.ConnectionStrings("DaltaNoEntities").ConnectionString)
         Try
             ' The record is reloaded from the query string. Only expense type, amount, personal
             ' flag and remarks are written back; the date, client and project stay as stored.
-            Dim Gasto As Gasto = GestorGasto.ObtenerGastoRecurso(CLng(Request.QueryString("GastoID")), CDate(Request.QueryString("FechaGasto")), Session("RecursoID"))
+            Dim Gasto As Gasto = GestorGastos.ObtenerGastoRecurso(CLng(Request.QueryString("GastoID")), CDate(Request.QueryString("FechaGasto")), Session("RecursoID"))
             Gasto.Gasto.GastoID = CLng(DropDownListGastos.SelectedValue)
             Gasto.Importe = CDbl(TextBoxImporte.Text)
             Gasto.IsPersonal = CheckBoxPersonal.Checked
             Gasto.Observaciones = TextBoxObservaciones.Text
-            GestorGasto.ModificarGasto(Gasto)
+            GestorGastos.ModificarGasto(Gasto)
             Response.Redirect("~/Pages/HorasGastos/AddGastos.aspx?date=" & CStr(Gasto.Fecha))
         Catch ex As Exception
-            Dim MsgBox As MsgBoxException = CType(Master.FindControl("MsgBoxExcepcion"), MsgBoxException)
-            MsgBox.cTextoCabecera = ex.GetType().ToString
-            MsgBox.cTextoExcepcion = ex.Message
-            CType(MsgBox.FindControl("ModalPopupExtenderPanel"), AjaxControlToolkit.ModalPopupExtender).Show()
+            Dim MsgBoxExcepcion As MsgBoxException = CType(Master.FindControl("MsgBoxExcepcion"), MsgBoxException)
+            MsgBoxExcepcion.cTextoCabecera = ex.GetType().ToString
+            MsgBoxExcepcion.cTextoExcepcion = ex.Message
+            CType(MsgBoxExcepcion.FindControl("ModalPopupExtenderPanel"), AjaxControlToolkit.ModalPopupExtender).Show()
         End Try
     End Sub
 
@@ -148,10 +148,10 @@ Public Class AddGastos
                     GridViewHoras.DataBind()
             End Select
         Catch ex As Exception
-            Dim MsgBox As MsgBoxException = CType(Master.FindControl("MsgBoxExcepcion"), MsgBoxException)
-            MsgBox.cTextoCabecera = ex.GetType().ToString
-            MsgBox.cTextoExcepcion = ex.Message
-            CType(MsgBox.FindControl("ModalPopupExtenderPanel"), AjaxControlToolkit.ModalPopupExtender).Show()
+            Dim MsgBoxExcepcion As MsgBoxException = CType(Master.FindControl("MsgBoxExcepcion"), MsgBoxException)
+            MsgBoxExcepcion.cTextoCabecera = ex.GetType().ToString
+            MsgBoxExcepcion.cTextoExcepcion = ex.Message
+            CType(MsgBoxExcepcion.FindControl("ModalPopupExtenderPanel"), AjaxControlToolkit.ModalPopupExtender).Show()
         End Try
     End Sub
 End Class
