@@ -1,4 +1,3 @@
-Imports DaltaNo.MsgBoxException
 Imports GarviLia.Recursos
 Imports System.Web.UI
 
@@ -21,7 +20,7 @@ Public Class GraficoCumplimiento
         Try
             ' Registering against the clicked control lets the script run after an UpdatePanel
             ' partial postback; List=Cumplimiento picks which report the viewer opens.
-            ScriptManager.RegisterStartupScript(sender, sender.GetType(), "Visor", "window.open('Visor/Visor.aspx?List=Cumplimiento&ProyectoID=" + Me.DropDownListProyectos.SelectedValue + "'" & ",null,'width=800px,height=500px,center=yes,resizable=no,status=false');", True)
+            ScriptManager.RegisterStartupScript(sender, sender.GetType(), "Visor", "window.open('Visor/Visor.aspx?List=Cumplimiento&ProyectoID=" + Me.DropDownListProyectos.SelectedValue + "',null,'width=800px,height=500px,center=yes,resizable=no,status=false');", True)
         Catch ex As Exception
             DirectCast(Master.FindControl("MsgBoxExcepcion"), MsgBoxException).cTextoCabecera = ex.GetType.ToString
             DirectCast(Master.FindControl("MsgBoxExcepcion"), MsgBoxException).cTextoExcepcion = ex.Message

@@ -1,10 +1,8 @@
 Imports System.Web
 Imports System.Web.UI
-Imports DaltaNo.Util
 Imports GarviLia
 Imports GarviLia.Recursos
 Imports GarviLia.Proyectos
-Imports GarviLia.Estados
 
 ''' <summary>
 ''' Filter page that builds a query string from the chosen filters and opens the deviations report

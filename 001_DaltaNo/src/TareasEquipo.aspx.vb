@@ -2,7 +2,6 @@ Imports System.Web.UI.WebControls
 Imports System.Data.Objects.SqlClient
 Imports GarviLia.Tareas
 Imports GarviLia.Recursos
-Imports GarviLia.Negocio
 Imports GarviLia.Tareas.Mail
 Imports System.Web.Security
 Imports System.Data.Entity
@@ -63,7 +62,6 @@ Public Class TareasEquipo
     Private Sub ButtonBuscar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonBuscar.Click
 
         Dim vCadenaSearch As String = "it.ProyectoID=@ProyectoID"
-        Dim vParametro As String
 
         Try
             'ON-DEMAND Where Expressions and Query Parameters
