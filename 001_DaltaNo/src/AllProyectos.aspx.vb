@@ -17,7 +17,7 @@ Public Class AllProyectos
             ' Only the first role counts: a user who has "Administrador" in any other position, or
             ' who has no roles, is treated as a non-administrator.
             bAdministrador = Not IsNothing(aRoles) AndAlso aRoles.Length > 0 AndAlso aRoles(0).Equals("Administrador")
-            Session.Item("RecursoID") = (CType(Session.Item("CurrentUser"), GarviLia.Recursos.Recurso)).RecursoID
+            Session.Item("RecursoID") = CType(Session.Item("CurrentUser"), GarviLia.Recursos.Recurso).RecursoID
         Catch ex As Exception
             DirectCast(Master.FindControl("MsgBoxExcepcion"), MsgBoxException).cTextoCabecera = ex.GetType.ToString
             DirectCast(Master.FindControl("MsgBoxExcepcion"), MsgBoxException).cTextoExcepcion = ex.Message

@@ -1,7 +1,6 @@
 Imports GarviLia.Definiciones.Clientes
 Imports System.Configuration
 Imports System.Linq.Expressions
-Imports GarviLia.App
 
 Partial Public Class _Default2
     Inherits System.Web.UI.Page
@@ -56,7 +55,7 @@ Partial Public Class _Default2
             ' and its message as the body.
             CType(Master.FindControl("MsgBoxExcepcion"), MsgBoxException).cTextoCabecera = ex.GetType.ToString
             CType(Master.FindControl("MsgBoxExcepcion"), MsgBoxException).cTextoExcepcion = ex.Message
-            CType(CType(Master.FindControl("MsgBoxExcepcion"), MsgBoxException).FindControl("ModalPopupExtenderPanel"), AjaxControlToolkit.ModalPopupExtender).Show()
+            CType(Master.FindControl("MsgBoxExcepcion").FindControl("ModalPopupExtenderPanel"), AjaxControlToolkit.ModalPopupExtender).Show()
         End Try
 
     End Sub
@@ -98,7 +97,7 @@ Partial Public Class _Default2
         Catch ex As Exception
             CType(Master.FindControl("MsgBoxExcepcion"), MsgBoxException).cTextoCabecera = ex.GetType.ToString
             CType(Master.FindControl("MsgBoxExcepcion"), MsgBoxException).cTextoExcepcion = ex.Message
-            CType(CType(Master.FindControl("MsgBoxExcepcion"), MsgBoxException).FindControl("ModalPopupExtenderPanel"), AjaxControlToolkit.ModalPopupExtender).Show()
+            CType(Master.FindControl("MsgBoxExcepcion").FindControl("ModalPopupExtenderPanel"), AjaxControlToolkit.ModalPopupExtender).Show()
         End Try
 
     End Sub
@@ -112,7 +111,7 @@ Partial Public Class _Default2
         Catch ex As Exception
             CType(Master.FindControl("MsgBoxExcepcion"), MsgBoxException).cTextoCabecera = ex.GetType.ToString
             CType(Master.FindControl("MsgBoxExcepcion"), MsgBoxException).cTextoExcepcion = ex.Message
-            CType(CType(Master.FindControl("MsgBoxExcepcion"), MsgBoxException).FindControl("ModalPopupExtenderPanel"), AjaxControlToolkit.ModalPopupExtender).Show()
+            CType(Master.FindControl("MsgBoxExcepcion").FindControl("ModalPopupExtenderPanel"), AjaxControlToolkit.ModalPopupExtender).Show()
         End Try
 
     End Sub
@@ -127,7 +126,7 @@ Partial Public Class _Default2
 
             CType(Master.FindControl("MsgBoxExcepcion"), MsgBoxException).cTextoCabecera = ex.GetType.ToString
             CType(Master.FindControl("MsgBoxExcepcion"), MsgBoxException).cTextoExcepcion = ex.Message
-            CType(CType(Master.FindControl("MsgBoxExcepcion"), MsgBoxException).FindControl("ModalPopupExtenderPanel"), AjaxControlToolkit.ModalPopupExtender).Show()
+            CType(Master.FindControl("MsgBoxExcepcion").FindControl("ModalPopupExtenderPanel"), AjaxControlToolkit.ModalPopupExtender).Show()
         End Try
 
     End Sub
@@ -166,7 +165,7 @@ Partial Public Class _Default2
         Catch ex As Exception
             CType(Master.FindControl("MsgBoxExcepcion"), MsgBoxException).cTextoCabecera = ex.GetType.ToString
             CType(Master.FindControl("MsgBoxExcepcion"), MsgBoxException).cTextoExcepcion = ex.Message
-            CType(CType(Master.FindControl("MsgBoxExcepcion"), MsgBoxException).FindControl("ModalPopupExtenderPanel"), AjaxControlToolkit.ModalPopupExtender).Show()
+            CType(Master.FindControl("MsgBoxExcepcion").FindControl("ModalPopupExtenderPanel"), AjaxControlToolkit.ModalPopupExtender).Show()
         End Try
 
     End Sub
@@ -177,8 +176,8 @@ Partial Public Class _Default2
 
             Select Case e.CommandName
                 Case "Modificar"
-                    ' The edit page gets the client ID, and it appears to send it back as "new" or
-                    ' "upd" so the row is highlighted.
+                    ' The edit page gets the client ID and sends it back as "new" or "upd" so the
+                    ' row is highlighted.
                     Response.Redirect("~/Pages/Definiciones/Clientes/AddCliente.aspx?ClienteID=" & e.CommandArgument)
                 Case "Eliminar"
                     ' Eliminar deletes the row itself. Activar and Desactivar only change IsBaja.
@@ -211,7 +210,7 @@ Partial Public Class _Default2
         Catch ex As Exception
             CType(Master.FindControl("MsgBoxExcepcion"), MsgBoxException).cTextoCabecera = ex.GetType.ToString
             CType(Master.FindControl("MsgBoxExcepcion"), MsgBoxException).cTextoExcepcion = ex.Message
-            CType(CType(Master.FindControl("MsgBoxExcepcion"), MsgBoxException).FindControl("ModalPopupExtenderPanel"), AjaxControlToolkit.ModalPopupExtender).Show()
+            CType(Master.FindControl("MsgBoxExcepcion").FindControl("ModalPopupExtenderPanel"), AjaxControlToolkit.ModalPopupExtender).Show()
         End Try
 
     End Sub

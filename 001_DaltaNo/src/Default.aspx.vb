@@ -9,7 +9,7 @@ Public Class _Default4
         Try
             ' Fails when there is no CurrentUser in the session. RecursoID is then left unset and
             ' the error is shown in the master page's dialog.
-            Session("RecursoID") = (CType(Session("CurrentUser"), GarviLia.Recursos.Recurso)).RecursoID
+            Session("RecursoID") = CType(Session("CurrentUser"), GarviLia.Recursos.Recurso).RecursoID
         Catch ex As Exception
             ' Every handler reports errors the same way: exception type as header, message as
             ' text, then the modal is opened.

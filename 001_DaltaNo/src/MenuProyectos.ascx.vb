@@ -10,7 +10,7 @@ Public Class MenuProyectos
     ''' </summary>
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
 
-        Dim path As String = Request.Url.AbsolutePath.ToString
+        Dim path As String = Request.Url.AbsolutePath
 
 
         If path.Contains("Proyectos/Default.aspx") Then

@@ -5,7 +5,7 @@ Partial Public Class MenuReporting
 
         ' AbsolutePath excludes the host and query string, so parameters never affect which entry
         ' is highlighted.
-        Dim url As String = Request.Url.AbsolutePath.ToString()
+        Dim url As String = Request.Url.AbsolutePath
 
         ' Matching is a case-sensitive substring test. The first matching branch wins, and a path
         ' matching none leaves every button with its markup styling.

@@ -5,7 +5,7 @@ Partial Public Class MenuTareas
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
 
-        Dim url As String = Request.Url.AbsolutePath.ToString()
+        Dim url As String = Request.Url.AbsolutePath
 
         ' Only the first matching path is highlighted, and other paths change nothing.
         If url.Contains("Tareas/Default.aspx") Then

@@ -25,7 +25,6 @@ Public Partial Class Site
 
             ' Mostramos la ventana modal con el error
             CType(MsgBoxExcepcion.FindControl("ModalPopupExtenderPanel"), AjaxControlToolkit.ModalPopupExtender).Show()
-            Return
         End Try
 
     End Sub

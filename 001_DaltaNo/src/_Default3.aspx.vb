@@ -217,8 +217,7 @@ Partial Public Class _Default3
             Select Case e.CommandName
 
                 Case "Modificar"
-                    Dim link As String = "~/Pages/Tareas/AddTarea.aspx?TareaID=" & e.CommandArgument
-                    Response.Redirect(link)
+                    Response.Redirect("~/Pages/Tareas/AddTarea.aspx?TareaID=" & e.CommandArgument)
 
                 Case "Eliminar"
                     Dim GTareas As New GestorTarea(ConfigurationManager.ConnectionStrings("DaltaNoEntities").ConnectionString)
