@@ -1,4 +1,4 @@
-<%@ Page Title="" MasterPageFile="~/SiteMaster.Master" AutoEventWireup="false" CodeBehind="AddGastos.aspx.vb" Inherits="DaltaNo.AddGastos" %>
+<%@ Page Title="" MasterPageFile="~/SiteMaster.Master" AutoEventWireup="false" CodeBehind="../../AddGastos.aspx.vb" Inherits="DaltaNo.AddGastos" %>
 <%@ Register Src="~/MenuLateral.ascx" TagName="MenuLateral" TagPrefix="uc" %>
 <%@ Register Src="~/MenuHorasGastos.ascx" TagName="MenuHorasGastos" TagPrefix="uc" %>
 <asp:Content ID="ContentLeft" ContentPlaceHolderID="LeftContent" runat="server">

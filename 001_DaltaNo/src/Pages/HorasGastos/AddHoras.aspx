@@ -1,4 +1,4 @@
-<%@ Page Title="" MasterPageFile="~/SiteMaster.Master" AutoEventWireup="false" CodeBehind="AddHoras.aspx.vb" Inherits="DaltaNo.AddHoras" %>
+<%@ Page Title="" MasterPageFile="~/SiteMaster.Master" AutoEventWireup="false" CodeBehind="../../AddHoras.aspx.vb" Inherits="DaltaNo.AddHoras" %>
 <%@ Register Src="~/MenuLateral.ascx" TagName="MenuLateral" TagPrefix="uc" %>
 <%@ Register Src="~/MenuHorasGastos.ascx" TagName="MenuHorasGastos" TagPrefix="uc" %>
 <asp:Content ID="ContentLeft" ContentPlaceHolderID="LeftContent" runat="server">

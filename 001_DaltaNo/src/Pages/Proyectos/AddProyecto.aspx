@@ -1,4 +1,4 @@
-<%@ Page Title="" MasterPageFile="~/SiteMaster.Master" AutoEventWireup="false" CodeBehind="AddProyecto.aspx.vb" Inherits="DaltaNo.AddProyecto" %>
+<%@ Page Title="" MasterPageFile="~/SiteMaster.Master" AutoEventWireup="false" CodeBehind="../../AddProyecto.aspx.vb" Inherits="DaltaNo.AddProyecto" %>
 <%@ Register Src="~/MenuLateral.ascx" TagName="MenuLateral" TagPrefix="uc" %>
 <%@ Register Src="~/MenuProyectos.ascx" TagName="MenuProyectos" TagPrefix="uc" %>
 <asp:Content ID="ContentLeft" ContentPlaceHolderID="LeftContent" runat="server">

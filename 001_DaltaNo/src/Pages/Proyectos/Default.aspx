@@ -1,4 +1,4 @@
-<%@ Page Title="" MasterPageFile="~/SiteMaster.Master" AutoEventWireup="false" CodeBehind="Default.aspx.vb" Inherits="DaltaNo._Default4" %>
+<%@ Page Title="" MasterPageFile="~/SiteMaster.Master" AutoEventWireup="false" CodeBehind="../../Default.aspx.vb" Inherits="DaltaNo._Default4" %>
 <%@ Register Src="~/MenuLateral.ascx" TagName="MenuLateral" TagPrefix="uc" %>
 <%@ Register Src="~/MenuProyectos.ascx" TagName="MenuProyectos" TagPrefix="uc" %>
 <asp:Content ID="ContentLeft" ContentPlaceHolderID="LeftContent" runat="server">

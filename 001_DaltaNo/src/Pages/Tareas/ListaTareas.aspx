@@ -1,4 +1,4 @@
-<%@ Page Title="" MasterPageFile="~/SiteMaster.Master" AutoEventWireup="false" CodeBehind="ListaTareas.2.aspx.vb" Inherits="DaltaNo.ListaTareas1" %>
+<%@ Page Title="" MasterPageFile="~/SiteMaster.Master" AutoEventWireup="false" CodeBehind="../../ListaTareas1.aspx.vb" Inherits="DaltaNo.ListaTareas1" %>
 <%@ Register Src="~/MenuLateral.ascx" TagName="MenuLateral" TagPrefix="uc" %>
 <%@ Register Src="~/MenuTareas.ascx" TagName="MenuTareas" TagPrefix="uc" %>
 <asp:Content ID="ContentLeft" ContentPlaceHolderID="LeftContent" runat="server">

@@ -1,4 +1,4 @@
-<%@ Page AutoEventWireup="false" CodeBehind="Visor.aspx.vb" Inherits="DaltaNo.Visor" %>
+<%@ Page AutoEventWireup="false" CodeBehind="../../../Visor.aspx.vb" Inherits="DaltaNo.Visor" %>
 <%@ Register Assembly="AjaxControlToolkit" Namespace="AjaxControlToolkit" TagPrefix="ajaxToolkit" %>
 <%@ Register Assembly="Microsoft.ReportViewer.WebForms" Namespace="Microsoft.Reporting.WebForms" TagPrefix="rsweb" %>
 <%@ Register Src="~/MsgBoxException.ascx" TagName="MsgBoxException" TagPrefix="uc" %>
