@@ -183,26 +183,26 @@ Partial Public Class _Default2
                     ' Eliminar deletes the row itself. Activar and Desactivar only change IsBaja.
                     ' Each command rebinds the grid so the list shows the change.
                     Dim gestor As New GestorCliente(ConfigurationManager.ConnectionStrings("DaltaNoEntities").ConnectionString)
-                    Dim o As Cliente
-                    o = gestor.ObtenerCliente(CType(e.CommandArgument, Long))
-                    gestor.EliminarCliente(o)
+                    Dim cliente As Cliente
+                    cliente = gestor.ObtenerCliente(CType(e.CommandArgument, Long))
+                    gestor.EliminarCliente(cliente)
                     GridViewClientes.DataBind()
 
                 Case "Activar"
                     Dim gestor As New GestorCliente(ConfigurationManager.ConnectionStrings("DaltaNoEntities").ConnectionString)
-                    Dim o As Cliente
-                    o = gestor.ObtenerCliente(CType(e.CommandArgument, Long))
-                    o.IsBaja = False
-                    gestor.ModificarCliente(o)
+                    Dim cliente As Cliente
+                    cliente = gestor.ObtenerCliente(CType(e.CommandArgument, Long))
+                    cliente.IsBaja = False
+                    gestor.ModificarCliente(cliente)
                     GridViewClientes.DataBind()
                     'Hacemos Borrado Lógico, de esta forma no tenemos problema con las relaciones
 
                 Case "Desactivar"
                     Dim gestor As New GestorCliente(ConfigurationManager.ConnectionStrings("DaltaNoEntities").ConnectionString)
-                    Dim o As Cliente
-                    o = gestor.ObtenerCliente(CType(e.CommandArgument, Long))
-                    o.IsBaja = True
-                    gestor.ModificarCliente(o)
+                    Dim cliente As Cliente
+                    cliente = gestor.ObtenerCliente(CType(e.CommandArgument, Long))
+                    cliente.IsBaja = True
+                    gestor.ModificarCliente(cliente)
                     'Hacemos Borrado Lógico, de esta forma no tenemos problema con las relaciones
                     GridViewClientes.DataBind()
 
